@@ -1,0 +1,4 @@
+Partial Class frmEmbroidery
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmPublications
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents btnNew As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnOpen As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSave As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDelete As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuReport As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnPrint As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnPrintAll As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnPrintBlank As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnHelp As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDone As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents tabAll As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabFront As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraScrollableControl2 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents GroupControl8 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnPicClear1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents picPhoto1 As System.Windows.Forms.PictureBox
+    Friend WithEvents tabBack As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraScrollableControl4 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnPicClear2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents picPhoto2 As System.Windows.Forms.PictureBox
+    Friend WithEvents tabImage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnPicClear3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents picPhoto3 As System.Windows.Forms.PictureBox
+    Friend WithEvents tabImage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnPicClear4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicZoom4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnPicOpen4 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents picPhoto4 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnDeleteFormat As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddFormat As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDeleteSubject As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddSubject As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDeleteAuthor As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddAuthor As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDeleteCategory As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnAddCategory As DevExpress.XtraEditors.SimpleButton
+End Class
