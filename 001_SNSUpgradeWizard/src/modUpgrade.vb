@@ -2,14 +2,16 @@ Module modUpgrade
 
     Private sMsg As String
     ''' <summary>
-    ''' Runs the whole upgrade in order: copy the folders, advance the progress bar, report
-    ''' completion, then record the upgrade in the settings.
+    ''' Runs the whole upgrade in order: copy the folders, convert the copied database, advance
+    ''' the progress bar, report completion, then record the upgrade in the settings.
     ''' </summary>
     Friend Sub BeginUpgrade()
         Try
             ' Copy errors are handled inside CopySNSFiles, so execution always continues to the
             ' completion message.
             Call CopySNSFiles()
+            ' The copied v7 database gets the v8 columns before anything writes to them.
+            Call FieldUpdate()
             frmUpgrade.ProgressBar1.PerformStep()
             frmUpgrade.ProgressBar1.Update()
 
