@@ -1,7 +1,7 @@
 Partial Public Class frmEquipment
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frmEquipment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmEquipment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' This flag stops chkActive_CheckedChanged from copying checkbox changes into
             ' udtEquipment while the screen is being set up. The Finally block always clears it,

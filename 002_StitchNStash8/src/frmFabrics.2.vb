@@ -14,7 +14,7 @@ Partial Public Class frmFabrics
 
 #Region "main"
 
-    Private Sub frmMaterials_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmMaterials_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Try
             ' bIsLoading stops the change handlers from writing into udtShow and udtFabric while
             ' the combos are being filled. Finally resets it even if a loader throws.

@@ -14,7 +14,7 @@ Partial Public Class frmNotions
     ''' Sets up filters, lookup lists and settings. bIsLoading stays True throughout so the change
     ''' handlers below do nothing while controls are filled.
     ''' </summary>
-    Private Sub frmNotions_Load(sender As Object, e As EventArgs)
+    Private Sub frmNotions_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
 

@@ -1,7 +1,7 @@
 Partial Public Class frmProjects
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub frmProjects_Load(sender As Object, e As EventArgs)
+    Private Sub frmProjects_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
 
