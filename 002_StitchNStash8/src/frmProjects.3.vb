@@ -469,7 +469,7 @@ Partial Public Class frmProjects
 
     Private Sub dtPicker2_EditValueChanged(sender As Object, e As EventArgs) Handles dtPicker2.EditValueChanged
 
-        If bIsLoading = False Then udtProject.Finish = dtPicker2.EditValue.ToString
+        If bIsLoading = False Then udtProject.Finish = CStr(dtPicker2.EditValue)
 
     End Sub
 
