@@ -15,7 +15,7 @@ Partial Public Class frmEmbroidery
     Public WithEvents Label5 As Label
 
 
-    Private Sub frmEmbroidery_Load(sender As Object, e As EventArgs)
+    Private Sub frmEmbroidery_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
 

@@ -13,7 +13,7 @@ Partial Public Class frmPatterns
 
 #Region " loading procedures "
 
-    Private Sub frmPatterns_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmPatterns_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Try
             ' bIsLoading makes the change handlers exit while the form fills its controls; the
             ' Finally block resets it even if a loader fails.

@@ -298,6 +298,23 @@ Partial Public Class frmPatterns
         End Try
     End Sub
 
+    Private Sub btnPaste_Click(sender As Object, e As EventArgs) Handles btnPaste.Click
+        ' Replaces the notes rather than appending; with no text on the clipboard GetText returns
+        ' an empty string, which clears them.
+        rtfNotes.Text = Clipboard.GetText
+    End Sub
+
+    Private Sub btnClearNotes_Click(sender As Object, e As EventArgs) Handles btnClearNotes.Click
+        rtfNotes.Text = String.Empty
+    End Sub
+
+    Private Sub btnCopyNotes_Click(sender As Object, e As EventArgs) Handles btnCopyNotes.Click
+        ' Clipboard.SetText throws on an empty string, hence the guard.
+        If rtfNotes.Text <> String.Empty Then
+            Clipboard.SetText(rtfNotes.Text)
+        End If
+    End Sub
+
     Private Sub btnReports_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrint.ItemClick, btnPrintAll.ItemClick, btnPrintBlank.ItemClick
         Dim iTag As Integer
 
