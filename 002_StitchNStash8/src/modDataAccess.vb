@@ -61,13 +61,6 @@ Module modDataAccess
 		Return recSet.Rows(0)
 	End Function
 
-	''' <summary>Row ID 0 of a print settings table, or Nothing.</summary>
-	Friend Function GetSettingsRow(ByVal sTable As String) As DataRow
-		Dim recSet As DataTable = GetDataTable("SELECT * FROM " & sTable & " WHERE ID = 0")
-		If recSet.Rows.Count = 0 Then Return Nothing
-		Return recSet.Rows(0)
-	End Function
-
 	Friend Sub DeleteRecord(ByVal sTable As String, ByVal sName As String)
 		ExecuteSQL("DELETE FROM " & sTable & " WHERE Name = @Name", "@Name", sName)
 	End Sub

@@ -41,30 +41,7 @@ Module modEmbroideryData
 	End Sub
 
 	Friend Sub LoadEmbroiderySettings()
-		Dim dr As DataRow = GetSettingsRow("EmbroideryPrintSettings")
-		If dr Is Nothing Then Exit Sub
-		With udtEmbroiderySettings
-			.Active = FieldBool(dr, "Active")
-			.ReportWidth = FieldText(dr, "ReportWidth")
-			.Borders = FieldBool(dr, "Borders")
-			.Name = FieldBool(dr, "Name")
-			.Category = FieldBool(dr, "Category")
-			.ColorFamily = FieldBool(dr, "ColorFamily")
-			.Artist = FieldBool(dr, "Artist")
-			.Company = FieldBool(dr, "Company")
-			.Description = FieldBool(dr, "Description")
-			.Colors = FieldBool(dr, "Colors")
-			.Dimensions = FieldBool(dr, "Dimensions")
-			.StitchCount = FieldBool(dr, "StitchCount")
-			.ColorStops = FieldBool(dr, "ColorStops")
-			.Formats = FieldBool(dr, "Formats")
-			.Source = FieldBool(dr, "Source")
-			.Price = FieldBool(dr, "Price")
-			.Image1 = FieldBool(dr, "Image1")
-			.Image2 = FieldBool(dr, "Image2")
-			.Notes = FieldBool(dr, "Notes")
-			.ColorPalette = FieldBool(dr, "ColorPalette")
-		End With
+		udtEmbroiderySettings = LoadPrintSettings("EmbroideryPrintSettings", udtEmbroiderySettings)
 	End Sub
 
 	'**************************************************************** Embroidery records **************************************************************************

@@ -59,40 +59,7 @@ Module modFabricsData
 	End Sub
 
 	Friend Sub LoadFabricPrintSettings()
-		Dim dr As DataRow = GetSettingsRow("FabricPrintSettings")
-		If dr Is Nothing Then Exit Sub
-		With udtFabricSettings
-			.Active = FieldBool(dr, "Active")
-			.ReportWidth = FieldText(dr, "ReportWidth")
-			.Borders = FieldBool(dr, "Borders")
-			.Name = FieldBool(dr, "Name")
-			.Storage = FieldBool(dr, "Storage")
-			.Construction = FieldBool(dr, "Construction")
-			.Description = FieldBool(dr, "Description")
-			.Fibers = FieldBool(dr, "Fibers")
-			.Width = FieldBool(dr, "Width")
-			.Weight = FieldBool(dr, "Weight")
-			.TopSelvage = FieldBool(dr, "TopSelvage")
-			.BottomSelvage = FieldBool(dr, "BottomSelvage")
-			.Direction = FieldBool(dr, "Direction")
-			.ColorFamily = FieldBool(dr, "ColorFamily")
-			.SpreadType = FieldBool(dr, "SpreadType")
-			.Length = FieldBool(dr, "Length")
-			.Size = FieldBool(dr, "Size")
-			.Care = FieldBool(dr, "Care")
-			.HStretch = FieldBool(dr, "HStretch")
-			.VStretch = FieldBool(dr, "VStretch")
-			.Colors = FieldBool(dr, "Colors")
-			.ColorPalette = FieldBool(dr, "ColorPalette")
-			.Source = FieldBool(dr, "Source")
-			.Price = FieldBool(dr, "Price")
-			.Quantity = FieldBool(dr, "Quantity")
-			.QuantityLeft = FieldBool(dr, "QuantityLeft")
-			.Units = FieldBool(dr, "Units")
-			.DatePurchased = FieldBool(dr, "DatePurchased")
-			.Image1 = FieldBool(dr, "Image1")
-			.Image2 = FieldBool(dr, "Image2")
-		End With
+		udtFabricSettings = LoadPrintSettings("FabricPrintSettings", udtFabricSettings)
 	End Sub
 
 	'**************************************************************** Fabric records **************************************************************************

@@ -44,35 +44,7 @@ Module modNotionsData
 	End Sub
 
 	Friend Sub LoadNotionsSettings()
-		Dim dr As DataRow = GetSettingsRow("NotionsPrintSettings")
-		If dr Is Nothing Then Exit Sub
-		With udtNotionSettings
-			.Active = FieldBool(dr, "Active")
-			.ReportWidth = FieldText(dr, "ReportWidth")
-			.Borders = FieldBool(dr, "Borders")
-			.Name = FieldBool(dr, "Name")
-			.Storage = FieldBool(dr, "Storage")
-			.Construction = FieldBool(dr, "Construction")
-			.Type = FieldBool(dr, "Type")
-			.ColorFamily = FieldBool(dr, "ColorFamily")
-			.Width = FieldBool(dr, "Width")
-			.Length = FieldBool(dr, "Length")
-			.Weight = FieldBool(dr, "Weight")
-			.Size = FieldBool(dr, "Size")
-			.Description = FieldBool(dr, "Description")
-			.Colors = FieldBool(dr, "Colors")
-			.ColorPalette = FieldBool(dr, "ColorPalette")
-			.Fibers = FieldBool(dr, "Fibers")
-			.Care = FieldBool(dr, "Care")
-			.Source = FieldBool(dr, "Source")
-			.Price = FieldBool(dr, "Price")
-			.Quantity = FieldBool(dr, "Quantity")
-			.QuantityLeft = FieldBool(dr, "QuantityLeft")
-			.Units = FieldBool(dr, "Units")
-			.DatePurchased = FieldBool(dr, "DatePurchased")
-			.Image1 = FieldBool(dr, "Image1")
-			.Image2 = FieldBool(dr, "Image2")
-		End With
+		udtNotionSettings = LoadPrintSettings("NotionsPrintSettings", udtNotionSettings)
 	End Sub
 
 	'**************************************************************** Notion records **************************************************************************
