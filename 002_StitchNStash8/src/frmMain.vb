@@ -30,8 +30,11 @@ Public Class frmMain
             bIsLoading = True
             Me.LookAndFeel.SetSkinStyle(udtGlobal.SkinName)
             Me.Text = udtGlobal.ProgramTitle
-            ' Saved size and position apply only when the window closed in Normal state.
-            If udtGlobal.WindowState = FormWindowState.Normal Then
+            ' Saved size and position apply only when the window closed in Normal state; a window
+            ' closed maximized opens maximized.
+            If udtGlobal.WindowState = FormWindowState.Maximized Then
+                Me.WindowState = FormWindowState.Maximized
+            ElseIf udtGlobal.WindowState = FormWindowState.Normal Then
                 Me.Size = udtGlobal.formMainSize
                 Me.Location = udtGlobal.formMainPt
                 ' On screens narrower than 1200, width becomes display minus 100, e.g. 1024 gives

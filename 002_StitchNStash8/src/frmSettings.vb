@@ -31,7 +31,7 @@ Public Class frmSettings
         End If
 
         If gbShowUpdate And gbRetailMode Then
-            tabAll.SelectedTabPage = tabAll.TabPages(2)
+            tabAll.SelectedTabPage = tabAll.TabPages(1)
         End If
 
         If gbRetailMode Then

@@ -165,7 +165,9 @@ Module modHTML
         Dim dResizeFactor As Double = 1.0
         ' Nothing is written when the file is missing, so the page then has no logo.
         If IO.File.Exists(sImageFilePath) Then
-            Bitmap = New Bitmap(sImageFilePath)
+            ' Read through System.IO, which resolves the path as File.Exists did; GDI+ opening the
+            ' file itself does not.
+            Bitmap = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sImageFilePath)))
             '  resize image to about 700 pixels wide
             If Bitmap.Width > 700 Then dResizeFactor = CDbl(Bitmap.Width - 700) / 700 + 1
             '  place the image

@@ -423,7 +423,9 @@ Module modHelp
       ' The test also covers an empty path, which is how topics without a screenshot reach here.
       If System.IO.File.Exists(sImageName) = True Then ' Load the image into memory and get the picturebox dimensions
          ' The image is loaded only to read its pixel width and height for the size attributes.
-         Dim Image1 As New Bitmap(sImageName)
+         ' Read through System.IO, which resolves the path as File.Exists did; GDI+ opening the
+         ' file itself does not.
+         Dim Image1 As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sImageName)))
 
          ' The divider row always comes before the image it belongs to.
          sBodyText += "<tr>" & vbCrLf

@@ -1,5 +1,8 @@
 Module modHelpTrees
 
+    'the help tree, pointed at frmHelp's tree when it loads
+    Friend tvIndex As TreeView
+
     ''' <summary>
     ''' These hold the newest node at each level, so calls must run in tree order: children attach
     ''' to the latest root, grandchildren to the latest child.

@@ -45,18 +45,6 @@ Module modSettings
 		udtColor.ColorCode = New String(10) {}
 		udtColor.ColorName = New String(10) {}
 
-		' Units is read from the database further down, so this factor uses whatever iUnits held
-		' before the load. A value of 1 gives factor 2.5 with RoundUnits 1, and any other value
-		' gives factor 1 with RoundUnits 3.
-		If udtGlobal.iUnits = 1 Then
-			udtGlobal.dUnits = 2.5  'set units to centimeters if selected
-			udtGlobal.RoundUnits = 1
-		Else
-			udtGlobal.dUnits = 1
-			udtGlobal.RoundUnits = 3
-		End If
-
-
 		Dim cnn As New SqlCeConnection(gsMaterialsData)
 		Dim recSet As DataTable = New DataTable
 		Dim strSQL As String
@@ -130,6 +118,16 @@ Module modSettings
 		Finally
 			recSet.Dispose()
 		End Try
+
+		' The factor follows the Units just read: 1 gives 2.54 (centimetres per inch, as Settings'
+		' Save sets it) with RoundUnits 1, and any other value gives factor 1 with RoundUnits 3.
+		If udtGlobal.iUnits = 1 Then
+			udtGlobal.dUnits = 2.54  'set units to centimeters if selected
+			udtGlobal.RoundUnits = 1
+		Else
+			udtGlobal.dUnits = 1
+			udtGlobal.RoundUnits = 3
+		End If
 
 		GetScreenResolution()
 

@@ -191,8 +191,8 @@ Module modUtilities
     If File.Exists(gsSystemPath & "\Projects\Project.html") Then
       Kill(gsSystemPath & "\Projects\Project.html")
     End If
-    If File.Exists(gsSystemPath & "\Contents\HTML\Gallery.html") Then
-      Kill(gsSystemPath & "\Contents\HTML\Gallery.html")
+    If File.Exists(gsSystemPath & "\Contents\HTML\gallery.html") Then
+      Kill(gsSystemPath & "\Contents\HTML\gallery.html")
     End If
     If File.Exists(gsSystemPath & "\Sources\Source.html") Then
       Kill(gsSystemPath & "\Sources\Source.html")
