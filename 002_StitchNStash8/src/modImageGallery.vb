@@ -163,16 +163,16 @@ Module modImageGallery
                     ' In Visual Basic, And binds tighter than Or, so this reads as (value present
                     ' And equal to the filter) Or filter is "All". A filter of "All" lets the row
                     ' through whatever its column holds.
-                    If Not (DBNull.Value.Equals(row.Item("Construction"))) And _
-                        CStr(row.Item("Construction")) = udtShow.ShowConstruction Or _
+                    If Not (DBNull.Value.Equals(row.Item("Construction"))) AndAlso _
+                        CStr(row.Item("Construction")) = udtShow.ShowConstruction OrElse _
                         udtShow.ShowConstruction = "All" Then
-                        If Not (DBNull.Value.Equals(row.Item("ColorFamily"))) And _
-                           CStr(row.Item("ColorFamily")) = udtShow.ShowColorFamily Or _
+                        If Not (DBNull.Value.Equals(row.Item("ColorFamily"))) AndAlso _
+                           CStr(row.Item("ColorFamily")) = udtShow.ShowColorFamily OrElse _
                             udtShow.ShowColorFamily = "All" Then
                             ' An empty or null image name falls back to Blank_256.png, so a cell
                             ' still appears when that file is present in sPath. Name is read only
                             ' when there is a real image name.
-                            If DBNull.Value.Equals(row.Item("Image1")) Or CStr(row.Item("Image1")) = String.Empty Then
+                            If DBNull.Value.Equals(row.Item("Image1")) OrElse CStr(row.Item("Image1")) = String.Empty Then
                                 sFilname = "Blank_256.png"
                             Else
                                 udtFabric.Name = CStr(row.Item("Name"))
@@ -199,7 +199,7 @@ Module modImageGallery
                                 sBodyText &= "<td ""colspan=1"">" & vbCrLf
                                 ' A file that exists but cannot be read as an image throws here,
                                 ' and the Catch below then ends this loader.
-                                Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                 If sizeImg.Height > sizeImg.Width Then
                                     If sizeImg.Height > iSize Then
                                         ' The ratio works out to the longer side divided by iSize,
@@ -243,7 +243,7 @@ Module modImageGallery
                         ' The second image goes through the same fallback, sizing and caption
                         ' steps as the first. It shares iCount, so it fills the cell after the
                         ' first picture, on the same row or the next.
-                        If DBNull.Value.Equals(row.Item("Image2")) Or CStr(row.Item("Image2")) = String.Empty Then
+                        If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                             sFilname = "Blank_256.png"
                         Else
                             udtFabric.Name = CStr(row.Item("Name"))
@@ -258,7 +258,7 @@ Module modImageGallery
                                 sBodyText &= "<tr>" & vbCrLf
                             End If
                             sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                            Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                            Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                             If sizeImg.Height > sizeImg.Width Then
                                 If sizeImg.Height > iSize Then
                                     dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -336,19 +336,19 @@ Module modImageGallery
                 udtNotion.Active = CBool(row.Item("Active"))
                 If (sView = "Show All") Or _
                         (sView = "Show Active Only" And udtNotion.Active) Then
-                    If Not (DBNull.Value.Equals(row.Item("Construction"))) And _
-                        CStr(row.Item("Construction")) = udtShow.ShowConstruction Or _
+                    If Not (DBNull.Value.Equals(row.Item("Construction"))) AndAlso _
+                        CStr(row.Item("Construction")) = udtShow.ShowConstruction OrElse _
                        udtShow.ShowConstruction = "All" Then
                         ' Type is tested against udtShow.ShowType, the same field the Equipment
                         ' and Projects loaders use.
-                        If Not (DBNull.Value.Equals(row.Item("Type"))) And _
-                             CStr(row.Item("Type")) = udtShow.ShowType Or _
+                        If Not (DBNull.Value.Equals(row.Item("Type"))) AndAlso _
+                             CStr(row.Item("Type")) = udtShow.ShowType OrElse _
                               udtShow.ShowType = "All" Then
-                            If Not (DBNull.Value.Equals(row.Item("ColorFamily"))) And _
-                               CStr(row.Item("ColorFamily")) = udtShow.ShowColorFamily Or _
+                            If Not (DBNull.Value.Equals(row.Item("ColorFamily"))) AndAlso _
+                               CStr(row.Item("ColorFamily")) = udtShow.ShowColorFamily OrElse _
                                udtShow.ShowColorFamily = "All" Then
                                 If DBNull.Value.Equals(row.Item("Image1")) _
-                                     Or CStr(row.Item("Image1")) = String.Empty Then
+                                     OrElse CStr(row.Item("Image1")) = String.Empty Then
                                     sFilname = "Blank_256.png"
                                 Else
                                     udtNotion.Name = CStr(row.Item("Name"))
@@ -363,7 +363,7 @@ Module modImageGallery
                                         sBodyText &= "<tr>" & vbCrLf
                                     End If
                                     sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                    Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                     If sizeImg.Height > sizeImg.Width Then
                                         If sizeImg.Height > iSize Then
                                             ' The longer side ends up at iSize. For example, a 768
@@ -392,7 +392,7 @@ Module modImageGallery
                                     End If
                                 End If
                             End If
-                            If DBNull.Value.Equals(row.Item("Image2")) Or CStr(row.Item("Image2")) = String.Empty Then
+                            If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                                 sFilname = "Blank_256.png"
                             Else
                                 udtNotion.Name = CStr(row.Item("Name"))
@@ -407,7 +407,7 @@ Module modImageGallery
                                     sBodyText &= "<tr>" & vbCrLf
                                 End If
                                 sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                 If sizeImg.Height > sizeImg.Width Then
                                     If sizeImg.Height > iSize Then
                                         dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -484,19 +484,19 @@ Module modImageGallery
                 udtEmbroidery.Active = CBool(row.Item("Active"))
                 If (sView = "Show All") Or _
                         (sView = "Show Active Only" And udtEmbroidery.Active) Then
-                    If Not (DBNull.Value.Equals(row.Item("Category"))) And _
-                        CStr(row.Item("Category")) = udtShow.ShowCategory Or _
+                    If Not (DBNull.Value.Equals(row.Item("Category"))) AndAlso _
+                        CStr(row.Item("Category")) = udtShow.ShowCategory OrElse _
                         udtShow.ShowCategory = "All" Then
                         ' Company is tested against udtShow.ShowCompany, the same field the
                         ' Patterns loader reads.
-                        If Not (DBNull.Value.Equals(row.Item("Company"))) And _
-                            CStr(row.Item("Company")) = udtShow.ShowCompany Or _
+                        If Not (DBNull.Value.Equals(row.Item("Company"))) AndAlso _
+                            CStr(row.Item("Company")) = udtShow.ShowCompany OrElse _
                             udtShow.ShowCompany = "All" Then
-                            If Not (DBNull.Value.Equals(row.Item("ColorFamily"))) And _
-                               CStr(row.Item("ColorFamily")) = udtShow.ShowColorFamily Or _
+                            If Not (DBNull.Value.Equals(row.Item("ColorFamily"))) AndAlso _
+                               CStr(row.Item("ColorFamily")) = udtShow.ShowColorFamily OrElse _
                                 udtShow.ShowColorFamily = "All" Then
                                 If DBNull.Value.Equals(row.Item("Image1")) _
-                                     Or CStr(row.Item("Image1")) = String.Empty Then
+                                     OrElse CStr(row.Item("Image1")) = String.Empty Then
                                     sFilname = "Blank_256.png"
                                 Else
 
@@ -512,7 +512,7 @@ Module modImageGallery
                                         sBodyText &= "<tr>" & vbCrLf
                                     End If
                                     sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                    Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                     If sizeImg.Height > sizeImg.Width Then
                                         If sizeImg.Height > iSize Then
                                             dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -539,7 +539,7 @@ Module modImageGallery
                             End If
                         End If
                     End If
-                    If DBNull.Value.Equals(row.Item("Image2")) Or CStr(row.Item("Image2")) = String.Empty Then
+                    If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                         sFilname = "Blank_256.png"
                     Else
                         udtEmbroidery.Name = CStr(row.Item("Name"))
@@ -554,7 +554,7 @@ Module modImageGallery
                             sBodyText &= "<tr>" & vbCrLf
                         End If
                         sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                        Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                        Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                         If sizeImg.Height > sizeImg.Width Then
                             If sizeImg.Height > iSize Then
                                 dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -630,11 +630,11 @@ Module modImageGallery
                 If (sView = "Show All") Or _
                         (sView = "Show Active Only" And udtEquipment.Active) Then
                     ' Type is the only column filter for this table apart from Active.
-                    If Not (DBNull.Value.Equals(row.Item("Type"))) And _
-                         CStr(row.Item("Type")) = udtShow.ShowType Or _
+                    If Not (DBNull.Value.Equals(row.Item("Type"))) AndAlso _
+                         CStr(row.Item("Type")) = udtShow.ShowType OrElse _
                           udtShow.ShowType = "All" Then
                         If DBNull.Value.Equals(row.Item("Image1")) _
-                                Or CStr(row.Item("Image1")) = String.Empty Then
+                                OrElse CStr(row.Item("Image1")) = String.Empty Then
                             sFilname = "Blank_256.png"
                         Else
                             udtEquipment.Name = CStr(row.Item("Name"))
@@ -649,7 +649,7 @@ Module modImageGallery
                                 sBodyText &= "<tr>" & vbCrLf
                             End If
                             sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                            Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                            Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                             If sizeImg.Height > sizeImg.Width Then
                                 If sizeImg.Height > iSize Then
                                     dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -674,7 +674,7 @@ Module modImageGallery
                             End If
                         End If
                     End If
-                    If DBNull.Value.Equals(row.Item("Image2")) Or CStr(row.Item("Image2")) = String.Empty Then
+                    If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                         sFilname = "Blank_256.png"
                     Else
                         udtEquipment.Name = CStr(row.Item("Name"))
@@ -689,7 +689,7 @@ Module modImageGallery
                             sBodyText &= "<tr>" & vbCrLf
                         End If
                         sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                        Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                        Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                         If sizeImg.Height > sizeImg.Width Then
                             If sizeImg.Height > iSize Then
                                 dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -768,27 +768,29 @@ Module modImageGallery
                 ' bLineImage is set when Image3 names a file, and bManuscriptImage when Image4
                 ' does. Below, they decide whether the third and fourth slots use the stored image
                 ' or the blank placeholder.
-                If Not (DBNull.Value.Equals(row.Item("Image3"))) And CStr(row.Item("Image3")) <> String.Empty Then
+                bLineImage = False
+                bManuscriptImage = False
+                If Not (DBNull.Value.Equals(row.Item("Image3"))) AndAlso CStr(row.Item("Image3")) <> String.Empty Then
                     bLineImage = True
                 End If
-                If Not (DBNull.Value.Equals(row.Item("Image4"))) And CStr(row.Item("Image4")) <> String.Empty Then
+                If Not (DBNull.Value.Equals(row.Item("Image4"))) AndAlso CStr(row.Item("Image4")) <> String.Empty Then
                     bManuscriptImage = True
                 End If
                 If (sView = "Show All") Or _
                         (sView = "Show Active Only" And udtPattern.Active) Then
-                    If Not (DBNull.Value.Equals(row.Item("Company"))) And _
-                        CStr(row.Item("Company")) = udtShow.ShowCompany Or _
+                    If Not (DBNull.Value.Equals(row.Item("Company"))) AndAlso _
+                        CStr(row.Item("Company")) = udtShow.ShowCompany OrElse _
                         udtShow.ShowCompany = "All" Then
-                        If Not (DBNull.Value.Equals(row.Item("Category"))) And _
-                              CStr(row.Item("Category")) = udtShow.ShowCategory Or _
+                        If Not (DBNull.Value.Equals(row.Item("Category"))) AndAlso _
+                              CStr(row.Item("Category")) = udtShow.ShowCategory OrElse _
                               udtShow.ShowCategory = "All" Then
                             ' BodyType is tested against udtShow.ShowBodyType; "All" passes every
                             ' row.
-                            If Not (DBNull.Value.Equals(row.Item("BodyType"))) And _
-                                     CStr(row.Item("BodyType")) = udtShow.ShowBodyType Or _
+                            If Not (DBNull.Value.Equals(row.Item("BodyType"))) AndAlso _
+                                     CStr(row.Item("BodyType")) = udtShow.ShowBodyType OrElse _
                                       udtShow.ShowBodyType = "All" Then
                                 If DBNull.Value.Equals(row.Item("Image1")) _
-                                     Or CStr(row.Item("Image1")) = String.Empty Then
+                                     OrElse CStr(row.Item("Image1")) = String.Empty Then
                                     sFilname = "Blank_256.png"
                                 Else
                                     udtPattern.Name = CStr(row.Item("Name"))
@@ -803,7 +805,7 @@ Module modImageGallery
                                         sBodyText &= "<tr>" & vbCrLf
                                     End If
                                     sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                    Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                     If sizeImg.Height > sizeImg.Width Then
                                         If sizeImg.Height > iSize Then
                                             dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -828,7 +830,7 @@ Module modImageGallery
                                     End If
                                 End If
                             End If
-                            If DBNull.Value.Equals(row.Item("Image2")) Or CStr(row.Item("Image2")) = String.Empty Then
+                            If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                                 sFilname = "Blank_256.png"
                             Else
                                 udtPattern.Name = CStr(row.Item("Name"))
@@ -843,7 +845,7 @@ Module modImageGallery
                                     sBodyText &= "<tr>" & vbCrLf
                                 End If
                                 sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                 If sizeImg.Height > sizeImg.Width Then
                                     If sizeImg.Height > iSize Then
                                         dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -876,7 +878,7 @@ Module modImageGallery
                             sFilname = "Blank_256.png"
                         Else
                             udtPattern.Name = CStr(row.Item("Name"))
-                            udtPattern.Image3 = CStr(row.Item("Image3"))
+                            udtPattern.Image3 = row.Item("Image3").ToString
                             sFilname = udtPattern.Image3
                         End If
                         If IO.File.Exists(sPath & sFilname) Then
@@ -887,7 +889,7 @@ Module modImageGallery
                                 sBodyText &= "<tr>" & vbCrLf
                             End If
                             sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                            Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                            Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                             If sizeImg.Height > sizeImg.Width Then
                                 If sizeImg.Height > iSize Then
                                     dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -918,7 +920,7 @@ Module modImageGallery
                             sFilname = "Blank_256.png"
                         Else
                             udtPattern.Name = CStr(row.Item("Name"))
-                            udtPattern.Image4 = CStr(row.Item("Image4"))
+                            udtPattern.Image4 = row.Item("Image4").ToString
                             sFilname = udtPattern.Image4
                         End If
                         If IO.File.Exists(sPath & sFilname) Then
@@ -929,7 +931,7 @@ Module modImageGallery
                                 sBodyText &= "<tr>" & vbCrLf
                             End If
                             sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                            Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                            Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                             If sizeImg.Height > sizeImg.Width Then
                                 If sizeImg.Height > iSize Then
                                     dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1009,37 +1011,39 @@ Module modImageGallery
 
                 ' The same flags as in LoadPatternImages, taken from the Books columns Image3 and
                 ' Image4.
-                If Not (DBNull.Value.Equals(row.Item("Image3"))) And CStr(row.Item("Image3")) <> String.Empty Then
+                bLineImage = False
+                bManuscriptImage = False
+                If Not (DBNull.Value.Equals(row.Item("Image3"))) AndAlso CStr(row.Item("Image3")) <> String.Empty Then
                     bLineImage = True
                 End If
-                If Not (DBNull.Value.Equals(row.Item("Image4"))) And CStr(row.Item("Image4")) <> String.Empty Then
+                If Not (DBNull.Value.Equals(row.Item("Image4"))) AndAlso CStr(row.Item("Image4")) <> String.Empty Then
                     bManuscriptImage = True
                 End If
                 If (sView = "Show All") Or _
                         (sView = "Show Active Only" And udtBook.Active) Then
-                    If Not (DBNull.Value.Equals(row.Item("Category"))) And _
-                          CStr(row.Item("Category")) = udtShow.ShowCategory Or _
+                    If Not (DBNull.Value.Equals(row.Item("Category"))) AndAlso _
+                          CStr(row.Item("Category")) = udtShow.ShowCategory OrElse _
                           udtShow.ShowCategory = "All" Then
-                        If Not (DBNull.Value.Equals(row.Item("Authors"))) And _
-                             CStr(row.Item("Authors")) = udtShow.ShowAuthor Or _
+                        If Not (DBNull.Value.Equals(row.Item("Authors"))) AndAlso _
+                             CStr(row.Item("Authors")) = udtShow.ShowAuthor OrElse _
                              udtShow.ShowAuthor = "All" Then
 
-                            If Not (DBNull.Value.Equals(row.Item("Publisher"))) And _
-                                     CStr(row.Item("Publisher")) = udtShow.ShowPublisher Or _
+                            If Not (DBNull.Value.Equals(row.Item("Publisher"))) AndAlso _
+                                     CStr(row.Item("Publisher")) = udtShow.ShowPublisher OrElse _
                                       udtShow.ShowPublisher = "All" Then
 
-                                If Not (DBNull.Value.Equals(row.Item("Subject"))) And _
-                                       CStr(row.Item("Subject")) = udtShow.ShowSubject Or _
+                                If Not (DBNull.Value.Equals(row.Item("Subject"))) AndAlso _
+                                       CStr(row.Item("Subject")) = udtShow.ShowSubject OrElse _
                                        udtShow.ShowSubject = "All" Then
 
                                     ' Format is compared with ShowFormats, spelled in the plural
                                     ' on udtShow.
-                                    If Not (DBNull.Value.Equals(row.Item("Format"))) And _
-                                       CStr(row.Item("Format")) = udtShow.ShowFormats Or _
+                                    If Not (DBNull.Value.Equals(row.Item("Format"))) AndAlso _
+                                       CStr(row.Item("Format")) = udtShow.ShowFormats OrElse _
                                        udtShow.ShowFormats = "All" Then
 
                                         If DBNull.Value.Equals(row.Item("Image1")) _
-                                         Or CStr(row.Item("Image1")) = String.Empty Then
+                                         OrElse CStr(row.Item("Image1")) = String.Empty Then
                                             sFilname = "Blank_256.png"
                                         Else
                                             udtBook.Name = CStr(row.Item("Name"))
@@ -1054,7 +1058,7 @@ Module modImageGallery
                                                 sBodyText &= "<tr>" & vbCrLf
                                             End If
                                             sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                            Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                            Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                             If sizeImg.Height > sizeImg.Width Then
                                                 If sizeImg.Height > iSize Then
                                                     dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1079,7 +1083,7 @@ Module modImageGallery
                                             End If
                                         End If
                                     End If
-                                    If DBNull.Value.Equals(row.Item("Image2")) Or CStr(row.Item("Image2")) = String.Empty Then
+                                    If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                                         sFilname = "Blank_256.png"
                                     Else
                                         udtBook.Name = CStr(row.Item("Name"))
@@ -1094,7 +1098,7 @@ Module modImageGallery
                                             sBodyText &= "<tr>" & vbCrLf
                                         End If
                                         sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                        Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                        Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                         If sizeImg.Height > sizeImg.Width Then
                                             If sizeImg.Height > iSize Then
                                                 dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1126,7 +1130,7 @@ Module modImageGallery
                                     sFilname = "Blank_256.png"
                                 Else
                                     udtBook.Name = CStr(row.Item("Name"))
-                                    udtBook.Image3 = CStr(row.Item("Image3"))
+                                    udtBook.Image3 = row.Item("Image3").ToString
                                     sFilname = udtBook.Image3
                                 End If
                                 If IO.File.Exists(sPath & sFilname) Then
@@ -1137,7 +1141,7 @@ Module modImageGallery
                                         sBodyText &= "<tr>" & vbCrLf
                                     End If
                                     sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                    Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                     If sizeImg.Height > sizeImg.Width Then
                                         If sizeImg.Height > iSize Then
                                             dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1169,7 +1173,7 @@ Module modImageGallery
                                 sFilname = "Blank_256.png"
                             Else
                                 udtBook.Name = CStr(row.Item("Name"))
-                                udtBook.Image4 = CStr(row.Item("Image4"))
+                                udtBook.Image4 = row.Item("Image4").ToString
                                 sFilname = udtBook.Image4
                             End If
                             If IO.File.Exists(sPath & sFilname) Then
@@ -1180,7 +1184,7 @@ Module modImageGallery
                                     sBodyText &= "<tr>" & vbCrLf
                                 End If
                                 sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                                Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                                Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                                 If sizeImg.Height > sizeImg.Width Then
                                     If sizeImg.Height > iSize Then
                                         dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1259,10 +1263,12 @@ Module modImageGallery
 
                 ' Image3 and Image4 decide below whether the third and fourth slots show the
                 ' stored picture or Blank_256.png.
-                If Not (DBNull.Value.Equals(row.Item("Image3"))) And CStr(row.Item("Image3")) <> String.Empty Then
+                bLineImage = False
+                bManuscriptImage = False
+                If Not (DBNull.Value.Equals(row.Item("Image3"))) AndAlso CStr(row.Item("Image3")) <> String.Empty Then
                     bLineImage = True
                 End If
-                If Not (DBNull.Value.Equals(row.Item("Image4"))) And CStr(row.Item("Image4")) <> String.Empty Then
+                If Not (DBNull.Value.Equals(row.Item("Image4"))) AndAlso CStr(row.Item("Image4")) <> String.Empty Then
                     bManuscriptImage = True
                 End If
 
@@ -1270,11 +1276,11 @@ Module modImageGallery
                         (sView = "Show Active Only" And udtProject.Active) Then
                     ' Type is tested against the same udtShow.ShowType that the Equipment and
                     ' Notions loaders use.
-                    If Not (DBNull.Value.Equals(row.Item("Type"))) And _
-                         CStr(row.Item("Type")) = udtShow.ShowType Or _
+                    If Not (DBNull.Value.Equals(row.Item("Type"))) AndAlso _
+                         CStr(row.Item("Type")) = udtShow.ShowType OrElse _
                           udtShow.ShowType = "All" Then
                         If DBNull.Value.Equals(row.Item("Image1")) _
-                                 Or CStr(row.Item("Image1")) = String.Empty Then
+                                 OrElse CStr(row.Item("Image1")) = String.Empty Then
                             sFilname = "Blank_256.png"
                         Else
                             udtProject.Name = CStr(row.Item("Name"))
@@ -1289,7 +1295,7 @@ Module modImageGallery
                                 sBodyText &= "<tr>" & vbCrLf
                             End If
                             sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                            Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                            Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                             If sizeImg.Height > sizeImg.Width Then
                                 If sizeImg.Height > iSize Then
                                     dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1315,7 +1321,7 @@ Module modImageGallery
                         End If
                     End If
 
-                    If DBNull.Value.Equals(row.Item("Image2")) Or CStr(row.Item("Image2")) = String.Empty Then
+                    If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                         sFilname = "Blank_256.png"
                     Else
                         udtProject.Name = CStr(row.Item("Name"))
@@ -1330,7 +1336,7 @@ Module modImageGallery
                             sBodyText &= "<tr>" & vbCrLf
                         End If
                         sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                        Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                        Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                         If sizeImg.Height > sizeImg.Width Then
                             If sizeImg.Height > iSize Then
                                 dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1361,7 +1367,7 @@ Module modImageGallery
                     sFilname = "Blank_256.png"
                 Else
                     udtProject.Name = CStr(row.Item("Name"))
-                    udtProject.Image3 = CStr(row.Item("Image3"))
+                    udtProject.Image3 = row.Item("Image3").ToString
                     sFilname = udtProject.Image3
                 End If
                 If IO.File.Exists(sPath & sFilname) Then
@@ -1372,7 +1378,7 @@ Module modImageGallery
                         sBodyText &= "<tr>" & vbCrLf
                     End If
                     sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                    Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                     If sizeImg.Height > sizeImg.Width Then
                         If sizeImg.Height > iSize Then
                             dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
@@ -1403,7 +1409,7 @@ Module modImageGallery
                     sFilname = "Blank_256.png"
                 Else
                     udtProject.Name = CStr(row.Item("Name"))
-                    udtProject.Image4 = CStr(row.Item("Image4"))
+                    udtProject.Image4 = row.Item("Image4").ToString
                     sFilname = udtProject.Image4
                 End If
                 If IO.File.Exists(sPath & sFilname) Then
@@ -1414,7 +1420,7 @@ Module modImageGallery
                         sBodyText &= "<tr>" & vbCrLf
                     End If
                     sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                    Dim sizeImg As Bitmap = New Bitmap(sPath & sFilname)
+                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
                     If sizeImg.Height > sizeImg.Width Then
                         If sizeImg.Height > iSize Then
                             dblRatio = ((sizeImg.Height - iSize) / iSize) + 1

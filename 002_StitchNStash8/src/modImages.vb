@@ -268,7 +268,7 @@ Module modImages
 
             ' The original goes into the Original subfolder under the same name, so the resized
             ' copy in the main folder and the original share one file name.
-            pbTest.Save(sReportsPath & "\Original\" & destFileName)
+            SaveImageFile(pbTest, sReportsPath & "\Original\" & destFileName, pbTest.RawFormat)
 
             ' Runs after the original is saved, and uses whatever x and y were just set, since
             ' they are module-level and shared between calls.
@@ -297,17 +297,16 @@ Module modImages
             ' loaded source image.
             iSourceImage = Image.FromFile(sourceFileName)
 
-            ' Only the jpeg check ignores case. Upper-case .GIF, .BMP or .PNG, or any other
-            ' extension, matches no branch and no file is written.
-            If fName.EndsWith(".jpg") Or fName.EndsWith(".jpeg") Or fName.EndsWith(".JPG") Or _
-               fName.EndsWith(".JPEG") Then ' JPEG (.jpg) source image and so destination image will be JPEG too ...
-                ph.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Jpeg)
-            ElseIf fName.EndsWith(".gif") Then ' GIF (.gif) source image and so destination image will be GIF too ...
-                ph.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Gif)
-            ElseIf fName.EndsWith(".bmp") Then
-                ph.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Bmp)
-            ElseIf fName.EndsWith(".png") Then
-                ph.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Png)
+            ' The extension is matched in any case (.JPG, .Png ...); any other extension matches no
+            ' branch and no file is written.
+            If LCase(fName).EndsWith(".jpg") Or LCase(fName).EndsWith(".jpeg") Then ' JPEG (.jpg) source image and so destination image will be JPEG too ...
+                SaveImageFile(ph.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Jpeg)
+            ElseIf LCase(fName).EndsWith(".gif") Then ' GIF (.gif) source image and so destination image will be GIF too ...
+                SaveImageFile(ph.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Gif)
+            ElseIf LCase(fName).EndsWith(".bmp") Then
+                SaveImageFile(ph.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Bmp)
+            ElseIf LCase(fName).EndsWith(".png") Then
+                SaveImageFile(ph.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Png)
             End If
         Catch ex As Exception
             ' Same reporting as OpenImage: the error is logged under this method's name and not
@@ -316,4 +315,25 @@ Module modImages
             GeneralError(sProcedureName, ex)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Saves through a FileStream. Under Mono a path given to Image.Save goes to libgdiplus as it
+    ''' is, where the program's backslash paths are not mapped (MONO_IOMAP), so the file would land
+    ''' beside the folder under a name holding backslashes.
+    ''' </summary>
+    Friend Sub SaveImageFile(ByVal imgSave As Image, ByVal sFile As String, ByVal fmtSave As ImageFormat)
+        Using fsImage As New FileStream(sFile, FileMode.Create)
+            imgSave.Save(fsImage, fmtSave)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Reads an image file into memory and returns it. The file is not kept open, so it can be
+    ''' replaced or deleted while the image is shown, and the read goes through System.IO, where
+    ''' Mono maps the program's backslash paths (New Bitmap(path) hands the path to libgdiplus).
+    ''' </summary>
+    Friend Function LoadImageFile(ByVal sFile As String) As Bitmap
+        ' The stream holds no file handle and has to live as long as the bitmap.
+        Return New Bitmap(New MemoryStream(File.ReadAllBytes(sFile)))
+    End Function
 End Module
