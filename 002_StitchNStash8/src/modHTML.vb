@@ -167,7 +167,7 @@ Module modHTML
         If IO.File.Exists(sImageFilePath) Then
             ' Read through System.IO, which resolves the path as File.Exists did; GDI+ opening the
             ' file itself does not.
-            Bitmap = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sImageFilePath)))
+            Bitmap = LoadImageFile(sImageFilePath)
             '  resize image to about 700 pixels wide
             If Bitmap.Width > 700 Then dResizeFactor = CDbl(Bitmap.Width - 700) / 700 + 1
             '  place the image

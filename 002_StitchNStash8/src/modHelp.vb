@@ -425,7 +425,7 @@ Module modHelp
          ' The image is loaded only to read its pixel width and height for the size attributes.
          ' Read through System.IO, which resolves the path as File.Exists did; GDI+ opening the
          ' file itself does not.
-         Dim Image1 As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(sImageName)))
+         Dim Image1 As Bitmap = LoadImageFile(sImageName)
 
          ' The divider row always comes before the image it belongs to.
          sBodyText += "<tr>" & vbCrLf
