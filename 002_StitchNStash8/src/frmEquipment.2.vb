@@ -118,8 +118,9 @@ Partial Public Class frmEquipment
                 ' The stored file name is added straight onto sImagePath with no separator. If the
                 ' file is missing, picPhoto1 stays as ClearEquipmentRecord left it.
                 If System.IO.File.Exists(sImagePath & udtEquipment.Image1) = True Then
-                    picPhoto1.Load(sImagePath & udtEquipment.Image1)
+                    picPhoto1.Image = LoadImageFile(sImagePath & udtEquipment.Image1)
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
+                    btnPicZoom1.Enabled = True
                 End If
             End If
 
@@ -129,8 +130,9 @@ Partial Public Class frmEquipment
                 ' The same rule applies to the second photo: it loads only when the name is set
                 ' and the file exists.
                 If System.IO.File.Exists(sImagePath & udtEquipment.Image2) = True Then
-                    picPhoto2.Load(sImagePath & udtEquipment.Image2)
+                    picPhoto2.Image = LoadImageFile(sImagePath & udtEquipment.Image2)
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
+                    btnPicZoom2.Enabled = True
                 End If
             End If
 

@@ -173,12 +173,12 @@ Partial Public Class frmEquipment
 
                 ' ClearEquipmentRecord leaves udtEquipment.Name set, so the deleted record's name
                 ' is still here to build the report file names.
-                If IO.File.Exists(sReportPath & udtEquipment.Name & ".pdf") Then
-                    Kill(sReportPath & udtEquipment.Name & ".pdf")
+                If IO.File.Exists(gsReportPath & udtEquipment.Name & ".pdf") Then
+                    Kill(gsReportPath & udtEquipment.Name & ".pdf")
                 End If
 
-                If IO.File.Exists(sReportPath & udtEquipment.Name & ".docx") Then
-                    Kill(sReportPath & udtEquipment.Name & ".docx")
+                If IO.File.Exists(gsReportPath & udtEquipment.Name & ".docx") Then
+                    Kill(gsReportPath & udtEquipment.Name & ".docx")
                 End If
 
                 ' With an empty image name the path is sImagePath itself, a folder, and
@@ -280,6 +280,11 @@ Partial Public Class frmEquipment
     Private Sub btnVendors_Click(sender As System.Object, e As System.EventArgs) Handles btnVendors.Click
 
         frmVendors.ShowDialog()
+        ' The Sources screen sets gsStashType and the summary controls for itself; they are set
+        ' back to this screen's.
+        gsStashType = "Equipment"
+        LoadEquipmentArrays()
+        GetReportsFilePath(sImagePath)
 
     End Sub
 

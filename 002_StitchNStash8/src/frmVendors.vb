@@ -313,6 +313,9 @@ Public Class frmVendors
     End Sub
     Private Sub btnDone_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnDone.ItemClick
 
+        ' Over a stash screen this form is a dialog; Close ends the dialog first (under Mono a
+        ' dialog that is only disposed leaves the screens below it disabled).
+        Me.Close()
         Me.Dispose()
         ' When the welcome screen is reopened the method exits early, so LoadVendorsComboBox runs
         ' only on the other path.
