@@ -143,7 +143,7 @@ Partial Public Class frmPatterns
                 'Updated 10/19/2023
                 GetReportsFilePath(sImagePath)
                 If File.Exists(sImagePath & udtPattern.Image1) Then
-                    picPhoto1.Load(sImagePath & udtPattern.Image1)
+                    picPhoto1.Image = LoadImageFile(sImagePath & udtPattern.Image1)
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom1.Enabled = True
                 End If
@@ -153,7 +153,7 @@ Partial Public Class frmPatterns
                 'Updated 10/19/2023
                 GetReportsFilePath(sImagePath)
                 If File.Exists(sImagePath & udtPattern.Image2) Then
-                    picPhoto2.Load(sImagePath & udtPattern.Image2)
+                    picPhoto2.Image = LoadImageFile(sImagePath & udtPattern.Image2)
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom2.Enabled = True
                 End If
@@ -163,7 +163,7 @@ Partial Public Class frmPatterns
                 'Updated 10/19/2023
                 GetReportsFilePath(sImagePath)
                 If File.Exists(sImagePath & udtPattern.Image3) Then
-                    picPhoto3.Load(sImagePath & udtPattern.Image3)
+                    picPhoto3.Image = LoadImageFile(sImagePath & udtPattern.Image3)
                     picPhoto3.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom3.Enabled = True
                 End If
@@ -173,7 +173,7 @@ Partial Public Class frmPatterns
                 'Updated 10/19/2023
                 GetReportsFilePath(sImagePath)
                 If File.Exists(sImagePath & udtPattern.Image4) Then
-                    picPhoto4.Load(sImagePath & udtPattern.Image4)
+                    picPhoto4.Image = LoadImageFile(sImagePath & udtPattern.Image4)
                     picPhoto4.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom4.Enabled = True
                 End If
@@ -208,6 +208,7 @@ Partial Public Class frmPatterns
             udtPattern.Category = String.Empty
             udtPattern.BodyType = String.Empty
             udtPattern.Storage = String.Empty
+            udtPattern.SizeRange = String.Empty
             udtPattern.Source = String.Empty
             udtPattern.Fabrics = String.Empty
             udtPattern.Width1 = "0"
@@ -314,8 +315,8 @@ Partial Public Class frmPatterns
                 DeletePatternRecord()
                 'delete reports if they exist
                 GetReportsFilePath(sImagePath)
-                If File.Exists(sReportPath & udtPattern.Name & ".pdf") Then Kill(sReportPath & udtPattern.Name & ".pdf")
-                If File.Exists(sReportPath & udtPattern.Name & ".docx") Then Kill(sReportPath & udtPattern.Name & ".docx")
+                If File.Exists(gsReportPath & udtPattern.Name & ".pdf") Then Kill(gsReportPath & udtPattern.Name & ".pdf")
+                If File.Exists(gsReportPath & udtPattern.Name & ".docx") Then Kill(gsReportPath & udtPattern.Name & ".docx")
                 ' When an image path is empty the tested path is just the folder, and File.Exists
                 ' returns False for a folder, so unused photo slots delete nothing.
                 If File.Exists(sImagePath & udtPattern.Image1) Then Kill(sImagePath & udtPattern.Image1)
@@ -384,6 +385,8 @@ Partial Public Class frmPatterns
 #Region " pattern detail "
     Private Sub btnVendors_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
+        ' frmVendors sets gsStashType to "Sources"; the summary and file paths are this screen's again.
+        gsStashType = "Patterns"
     End Sub
 #End Region
 

@@ -313,6 +313,9 @@ Public Class frmVendors
     End Sub
     Private Sub btnDone_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnDone.ItemClick
 
+        ' Close ends ShowDialog (the stash screens' Sources button) and enables the screen again,
+        ' which Dispose alone does not do under Mono.
+        Me.Close()
         Me.Dispose()
         ' When the welcome screen is reopened the method exits early, so LoadVendorsComboBox runs
         ' only on the other path.
