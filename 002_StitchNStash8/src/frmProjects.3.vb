@@ -58,7 +58,7 @@ Partial Public Class frmProjects
 
                 If File.Exists(sImagePath & udtProject.Image1) Then
 
-                    picPhoto1.Load(sImagePath & udtProject.Image1)
+                    picPhoto1.Image = LoadImageFile(sImagePath & udtProject.Image1)
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom1.Enabled = True
 
@@ -72,7 +72,7 @@ Partial Public Class frmProjects
 
                 If File.Exists(sImagePath & udtProject.Image2) Then
 
-                    picPhoto2.Load(sImagePath & udtProject.Image2)
+                    picPhoto2.Image = LoadImageFile(sImagePath & udtProject.Image2)
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom2.Enabled = True
 
@@ -86,7 +86,7 @@ Partial Public Class frmProjects
 
                 If File.Exists(sImagePath & udtProject.Image3) Then
 
-                    picPhoto3.Load(sImagePath & udtProject.Image3)
+                    picPhoto3.Image = LoadImageFile(sImagePath & udtProject.Image3)
                     picPhoto3.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom3.Enabled = True
 
@@ -100,7 +100,7 @@ Partial Public Class frmProjects
 
                 If File.Exists(sImagePath & udtProject.Image4) Then
 
-                    picPhoto4.Load(sImagePath & udtProject.Image4)
+                    picPhoto4.Image = LoadImageFile(sImagePath & udtProject.Image4)
                     picPhoto4.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom4.Enabled = True
 
@@ -244,14 +244,14 @@ Partial Public Class frmProjects
     End Sub
 
     ''' <summary>
-    ''' Report files are found by project name, which ClearProjectRecord leaves in place, so the
-    ''' name is still available for the lookups after the clear.
+    ''' Report files are found by project name and photos by their file names, so the record is
+    ''' cleared only after its files are deleted.
     ''' </summary>
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.ItemClick
 
         Try
 
-            sMsg = "This command CANNOT be undone.  Delete material record " & udtProject.Name & "?"
+            sMsg = "This command CANNOT be undone.  Delete project record " & udtProject.Name & "?"
             iResponse = CustomBox(sMsg, 2)
 
             ' A reply of 2 from CustomBox is taken as confirmation; any other reply leaves the
@@ -260,14 +260,12 @@ Partial Public Class frmProjects
 
                 DeleteProjectRecord()
 
-                ClearProjectRecord()
-
-                If File.Exists(sReportPath & udtProject.Name & ".pdf") Then
-                    Kill(sReportPath & udtProject.Name & ".pdf")
+                If File.Exists(gsReportPath & udtProject.Name & ".pdf") Then
+                    Kill(gsReportPath & udtProject.Name & ".pdf")
                 End If
 
-                If File.Exists(sReportPath & udtProject.Name & ".docx") Then
-                    Kill(sReportPath & udtProject.Name & ".docx")
+                If File.Exists(gsReportPath & udtProject.Name & ".docx") Then
+                    Kill(gsReportPath & udtProject.Name & ".docx")
                 End If
 
                 If File.Exists(sImagePath & udtProject.Image1) Then
@@ -285,6 +283,8 @@ Partial Public Class frmProjects
                 If File.Exists(sImagePath & udtProject.Image4) Then
                     Kill(sImagePath & udtProject.Image4)
                 End If
+
+                ClearProjectRecord()
 
             End If
 
@@ -693,7 +693,7 @@ Partial Public Class frmProjects
     End Sub
 
     Private Sub btnCopyNotes_Click(sender As Object, e As EventArgs) Handles btnCopyNotes.Click
-        Clipboard.SetText(rtfNotes.Text)
+        If rtfNotes.Text <> String.Empty Then Clipboard.SetText(rtfNotes.Text)
     End Sub
 
     Private Sub btnReports_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles btnPrint.ItemClick, btnPrintAll.ItemClick, btnPrintBlank.ItemClick
