@@ -244,6 +244,9 @@ Public Class frmColors
         Dim Index As Integer
 
         'Clean up and close form
+        ' Close ends the dialog first (under Mono a dialog that is only disposed leaves the screen
+        ' below it disabled).
+        Me.Close()
         Me.Dispose()
 
         ' Only flags 0, 1 and 4 receive the palette name (fabric, notion and embroidery). Any
@@ -272,6 +275,7 @@ Public Class frmColors
     'PURPOSE:  Close form
     Private Sub btnCancel_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCancel.ItemClick
         'Clean up and close form
+        Me.Close()
         Me.Dispose()
     End Sub
 #End Region

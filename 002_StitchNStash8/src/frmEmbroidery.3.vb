@@ -59,12 +59,12 @@ Partial Public Class frmEmbroidery
             ' A photo is shown only if its file still exists; otherwise its zoom button stays off.
             GetReportsFilePath(sImagePath)
             If udtEmbroidery.Image1 <> String.Empty AndAlso File.Exists(sImagePath & udtEmbroidery.Image1) Then
-                picPhoto1.Load(sImagePath & udtEmbroidery.Image1)
+                picPhoto1.Image = LoadImageFile(sImagePath & udtEmbroidery.Image1)
                 picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom1.Enabled = True
             End If
             If udtEmbroidery.Image2 <> String.Empty AndAlso File.Exists(sImagePath & udtEmbroidery.Image2) Then
-                picPhoto2.Load(sImagePath & udtEmbroidery.Image2)
+                picPhoto2.Image = LoadImageFile(sImagePath & udtEmbroidery.Image2)
                 picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                 btnPicZoom2.Enabled = True
             End If
