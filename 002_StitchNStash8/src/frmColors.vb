@@ -97,9 +97,9 @@ Public Class frmColors
             txtNumColors.Text = String.Empty
             For Index = 0 To 9
                 cboColor(Index).Enabled = False
-                cboColor(Index).EditValue = White
+                cboColor(Index).EditValue = Transparent
                 ' Must follow the EditValue change. That change fires EditValueChanged, which
-                ' would otherwise copy White into the array.
+                ' would otherwise copy Transparent into the array.
                 udtColor.Color(Index) = Nothing
                 txtColorCodes(Index).Enabled = False
                 txtColorCodes(Index).Text = String.Empty
@@ -126,7 +126,7 @@ Public Class frmColors
             'Clear fields
             For Index = 0 To 9
                 cboColor(Index).Enabled = False
-                cboColor(Index).EditValue = White
+                cboColor(Index).EditValue = Transparent
                 udtColor.Color(Index) = Nothing
                 txtColorCodes(Index).Enabled = False
                 txtColorCodes(Index).Text = String.Empty
@@ -246,6 +246,10 @@ Public Class frmColors
         'Clean up and close form
         Me.Dispose()
 
+        ' A click in the list changes only udtColor.Name, so the palette of that name is read
+        ' again: the record gets its own colours, not those of the palette opened before.
+        If udtColor.Name <> String.Empty Then LoadColorRecord()
+
         ' Only flags 0, 1 and 4 receive the palette name (fabric, notion and embroidery). Any
         ' other flag leaves all three untouched.
         Select Case giWelcomeFlag
@@ -287,7 +291,7 @@ Public Class frmColors
         ' disabled.
         For Index = 0 To 9
             cboColor(Index).Enabled = False
-            cboColor(Index).EditValue = White
+            cboColor(Index).EditValue = Transparent
             udtColor.Color(Index) = Nothing
             txtColorCodes(Index).Enabled = False
             txtColorCodes(Index).Text = String.Empty

@@ -176,7 +176,7 @@ Partial Public Class frmFabrics
                 ' A photo is shown only if its file still exists. A missing file leaves the
                 ' picture empty and its zoom button disabled.
                 If File.Exists(sImagePath & udtFabric.Image1) Then
-                    picPhoto1.Load(sImagePath & udtFabric.Image1)
+                    picPhoto1.Image = LoadImageFile(sImagePath & udtFabric.Image1)
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom1.Enabled = True
                 End If
@@ -185,7 +185,7 @@ Partial Public Class frmFabrics
             If udtFabric.Image2 <> String.Empty Then
                 GetReportsFilePath(sImagePath)
                 If File.Exists(sImagePath & udtFabric.Image2) Then
-                    picPhoto2.Load(sImagePath & udtFabric.Image2)
+                    picPhoto2.Image = LoadImageFile(sImagePath & udtFabric.Image2)
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom2.Enabled = True
                 End If
@@ -319,6 +319,9 @@ Partial Public Class frmFabrics
             iResponse = CustomBox(sMsg, 2)
             Select Case iResponse
                 Case Is = 2
+                    ' A click in the tree selects a record without loading it, so the selected
+                    ' record is read first: its photos are the ones to delete.
+                    LoadFabricRecord()
                     ' Image names are copied out before ClearFabricRecord runs, because it empties
                     ' Image1 and Image2. Without the copy the photo files would stay on disk.
                     Dim sImage1 As String = udtFabric.Image1
@@ -328,9 +331,9 @@ Partial Public Class frmFabrics
                     ' ClearFabricRecord leaves udtFabric.Name alone, so the name still holds the
                     ' deleted record's key here. The report files are found by that key with an
                     ' .html, .pdf or .docx extension.
-                    If File.Exists(sReportPath & udtFabric.Name & ".html") Then Kill(sReportPath & udtFabric.Name & ".html")
-                    If File.Exists(sReportPath & udtFabric.Name & ".pdf") Then Kill(sReportPath & udtFabric.Name & ".pdf")
-                    If File.Exists(sReportPath & udtFabric.Name & ".docx") Then Kill(sReportPath & udtFabric.Name & ".docx")
+                    If File.Exists(gsReportPath & udtFabric.Name & ".html") Then Kill(gsReportPath & udtFabric.Name & ".html")
+                    If File.Exists(gsReportPath & udtFabric.Name & ".pdf") Then Kill(gsReportPath & udtFabric.Name & ".pdf")
+                    If File.Exists(gsReportPath & udtFabric.Name & ".docx") Then Kill(gsReportPath & udtFabric.Name & ".docx")
                     ' When a record had no photo, the path is only the image folder. File.Exists
                     ' returns False for a folder, so nothing is deleted.
                     If File.Exists(sImagePath & sImage1) Then Kill(sImagePath & sImage1)
@@ -404,6 +407,9 @@ Partial Public Class frmFabrics
 #Region "venodrs, colors"
     Private Sub btnVendors_Click(sender As Object, e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
+        ' Sources sets the stash type, and with it the report folder, to its own.
+        gsStashType = "Fabrics"
+        GetReportsFilePath(sImagePath)
     End Sub
 
     Private Sub btnColors_Click(sender As Object, e As EventArgs) Handles btnColors.Click

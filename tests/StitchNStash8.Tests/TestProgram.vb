@@ -34,7 +34,7 @@ Public Module TestProgram
     Private Sub MakeDatabase(ByVal sFile As String, ByVal sSchema As String)
         Dim psi As New ProcessStartInfo("sqlite3", """" & sFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
         Dim p As Process = Process.Start(psi)
-        p.StandardInput.Write(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sSchema)))
+        p.StandardInput.Write(File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(TestProgram).Assembly.Location), sSchema)))
         p.StandardInput.Close()
         p.WaitForExit()
     End Sub
