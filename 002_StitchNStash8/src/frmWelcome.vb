@@ -66,6 +66,14 @@ Public Class frmWelcome
     Private Sub btnGallery_Click(sender As Object, e As EventArgs) Handles btnGallery.Click
         Try
             frmMain.Cursor = Cursors.WaitCursor
+            ' The loaders also test the screens' filters, which hide every record while unset (before
+            ' any screen is opened) and otherwise hold the last screen's choice; the hub filters by
+            ' the view only.
+            With udtShow
+                .ShowConstruction = "All" : .ShowColorFamily = "All" : .ShowType = "All" : .ShowCompany = "All"
+                .ShowBodyType = "All" : .ShowCategory = "All" : .ShowAuthor = "All" : .ShowPublisher = "All"
+                .ShowSubject = "All" : .ShowFormats = "All"
+            End With
             GenerateCatalogHTML("All", udtShow.ShowView, "Medium", "Medium")
             Process.Start(gsSystemPath & "\Contents\HTML\gallery.html")
         Catch ex As Exception
