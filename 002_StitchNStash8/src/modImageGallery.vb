@@ -1360,89 +1360,89 @@ Module modImageGallery
                             sBodyText &= "</tr>" & vbCrLf
                         End If
                     End If
-                    ' The placeholder stands in for Image3 only when Image4 is present and Image3 is
-                    ' not.
-                    If Not (bLineImage) And (bManuscriptImage) Then
-                        sFilname = "Blank_256.png"
+                ' The placeholder stands in for Image3 only when Image4 is present and Image3 is
+                ' not.
+                If Not (bLineImage) And (bManuscriptImage) Then
+                    sFilname = "Blank_256.png"
+                Else
+                    udtProject.Name = CStr(row.Item("Name"))
+                    udtProject.Image3 = row.Item("Image3").ToString
+                    sFilname = udtProject.Image3
+                End If
+                If IO.File.Exists(sPath & sFilname) Then
+                    dblRatio = 1.0
+                    iCount += 1
+
+                    If Not IsEvenNum(iCount) Then
+                        sBodyText &= "<tr>" & vbCrLf
+                    End If
+                    sBodyText &= "<td ""colspan=1"">" & vbCrLf
+                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
+                    If sizeImg.Height > sizeImg.Width Then
+                        If sizeImg.Height > iSize Then
+                            dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
+                        End If
                     Else
-                        udtProject.Name = CStr(row.Item("Name"))
-                        udtProject.Image3 = row.Item("Image3").ToString
-                        sFilname = udtProject.Image3
-                    End If
-                    If IO.File.Exists(sPath & sFilname) Then
-                        dblRatio = 1.0
-                        iCount += 1
-
-                        If Not IsEvenNum(iCount) Then
-                            sBodyText &= "<tr>" & vbCrLf
-                        End If
-                        sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                        Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
-                        If sizeImg.Height > sizeImg.Width Then
-                            If sizeImg.Height > iSize Then
-                                dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
-                            End If
-                        Else
-                            If sizeImg.Width > iSize Then
-                                dblRatio = ((sizeImg.Width - iSize) / iSize) + 1
-                            End If
-                        End If
-
-                        sBodyText &= "<div class=""padding"" align=""center""><img src=""" & sPath & sFilname & """" & _
-                                        "alt=""brivomex.example"" width=""" & CStr(sizeImg.Width / dblRatio) & """ " & _
-                                         "height=""" & CStr(sizeImg.Height / dblRatio) & """ /></div>" & vbCrLf
-                        If sFilname = "Blank_256.png" Then
-                            sBodyText &= "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
-                        Else
-                            sBodyText &= "<p class=""textCaption"">" & udtProject.Name & "</p>" & vbCrLf
-                        End If
-                        sBodyText &= "</td>" & vbCrLf
-                        If IsEvenNum(iCount) Then
-                            sBodyText &= "</tr>" & vbCrLf
+                        If sizeImg.Width > iSize Then
+                            dblRatio = ((sizeImg.Width - iSize) / iSize) + 1
                         End If
                     End If
 
-                    ' The placeholder stands in for Image4 only when Image3 is present and Image4 is
-                    ' not.
-                    If bLineImage And Not (bManuscriptImage) Then
-                        sFilname = "Blank_256.png"
+                    sBodyText &= "<div class=""padding"" align=""center""><img src=""" & sPath & sFilname & """" & _
+                                    "alt=""brivomex.example"" width=""" & CStr(sizeImg.Width / dblRatio) & """ " & _
+                                     "height=""" & CStr(sizeImg.Height / dblRatio) & """ /></div>" & vbCrLf
+                    If sFilname = "Blank_256.png" Then
+                        sBodyText &= "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
                     Else
-                        udtProject.Name = CStr(row.Item("Name"))
-                        udtProject.Image4 = row.Item("Image4").ToString
-                        sFilname = udtProject.Image4
+                        sBodyText &= "<p class=""textCaption"">" & udtProject.Name & "</p>" & vbCrLf
                     End If
-                    If IO.File.Exists(sPath & sFilname) Then
-                        dblRatio = 1.0
-                        iCount += 1
+                    sBodyText &= "</td>" & vbCrLf
+                    If IsEvenNum(iCount) Then
+                        sBodyText &= "</tr>" & vbCrLf
+                    End If
+                End If
 
-                        If Not IsEvenNum(iCount) Then
-                            sBodyText &= "<tr>" & vbCrLf
-                        End If
-                        sBodyText &= "<td ""colspan=1"">" & vbCrLf
-                        Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
-                        If sizeImg.Height > sizeImg.Width Then
-                            If sizeImg.Height > iSize Then
-                                dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
-                            End If
-                        Else
-                            If sizeImg.Width > iSize Then
-                                dblRatio = ((sizeImg.Width - iSize) / iSize) + 1
-                            End If
-                        End If
+                ' The placeholder stands in for Image4 only when Image3 is present and Image4 is
+                ' not.
+                If bLineImage And Not (bManuscriptImage) Then
+                    sFilname = "Blank_256.png"
+                Else
+                    udtProject.Name = CStr(row.Item("Name"))
+                    udtProject.Image4 = row.Item("Image4").ToString
+                    sFilname = udtProject.Image4
+                End If
+                If IO.File.Exists(sPath & sFilname) Then
+                    dblRatio = 1.0
+                    iCount += 1
 
-                        sBodyText &= "<div class=""padding"" align=""center""><img src=""" & sPath & sFilname & """" & _
-                                        "alt=""brivomex.example"" width=""" & CStr(sizeImg.Width / dblRatio) & """ " & _
-                                         "height=""" & CStr(sizeImg.Height / dblRatio) & """ /></div>" & vbCrLf
-                        If sFilname = "Blank_256.png" Then
-                            sBodyText &= "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
-                        Else
-                            sBodyText &= "<p class=""textCaption"">" & udtProject.Name & "</p>" & vbCrLf
+                    If Not IsEvenNum(iCount) Then
+                        sBodyText &= "<tr>" & vbCrLf
+                    End If
+                    sBodyText &= "<td ""colspan=1"">" & vbCrLf
+                    Dim sizeImg As Bitmap = LoadImageFile(sPath & sFilname)
+                    If sizeImg.Height > sizeImg.Width Then
+                        If sizeImg.Height > iSize Then
+                            dblRatio = ((sizeImg.Height - iSize) / iSize) + 1
                         End If
-                        sBodyText &= "</td>" & vbCrLf
-                        If IsEvenNum(iCount) Then
-                            sBodyText &= "</tr>" & vbCrLf
+                    Else
+                        If sizeImg.Width > iSize Then
+                            dblRatio = ((sizeImg.Width - iSize) / iSize) + 1
                         End If
                     End If
+
+                    sBodyText &= "<div class=""padding"" align=""center""><img src=""" & sPath & sFilname & """" & _
+                                    "alt=""brivomex.example"" width=""" & CStr(sizeImg.Width / dblRatio) & """ " & _
+                                     "height=""" & CStr(sizeImg.Height / dblRatio) & """ /></div>" & vbCrLf
+                    If sFilname = "Blank_256.png" Then
+                        sBodyText &= "<p class=""textCaption"">&nbsp;</div>" & vbCrLf
+                    Else
+                        sBodyText &= "<p class=""textCaption"">" & udtProject.Name & "</p>" & vbCrLf
+                    End If
+                    sBodyText &= "</td>" & vbCrLf
+                    If IsEvenNum(iCount) Then
+                        sBodyText &= "</tr>" & vbCrLf
+                    End If
+                End If
                 End If
                 iIndex += 1
             Next
