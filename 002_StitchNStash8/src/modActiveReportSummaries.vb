@@ -101,12 +101,12 @@ Module modActiveReportSummaries
                 If iNumSections > 0 Then
 
                     ' Up to five colours fit in one table; more are split across two. For 8
-                    ' colours the calls are (5, 4, 0) and then (3, 4, 5).
+                    ' colours the calls are (5, 4, 0) and then (3, 2, 5).
                     If udtColor.NumColors <= 5 Then
                         CreateColorPaletteTable(udtColor.NumColors, udtColor.NumColors - 1, 0)
                     Else
                         CreateColorPaletteTable(5, 4, 0)
-                        CreateColorPaletteTable(udtColor.NumColors - 5, 4, 5)
+                        CreateColorPaletteTable(udtColor.NumColors - 5, udtColor.NumColors - 6, 5)
                     End If
                 End If
             End If

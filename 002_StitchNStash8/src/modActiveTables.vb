@@ -123,17 +123,17 @@ Module modActiveTables
                                             ' that name has to be set first.
                                             udtColor.Name = udtEmbroidery.ColorName
                                             LoadColorRecord()
+                                            iResult = udtColor.NumColors
                                             If iResult > 0 Then
-                                                iResult = udtColor.NumColors
                                                 ' Palettes of up to five colors go in one table.
                                                 ' Larger palettes are split: for 8 colors the calls
-                                                ' are (5, 4, 0) and then (3, 4, 5). For 12 colors
+                                                ' are (5, 4, 0) and then (3, 2, 5). For 12 colors
                                                 ' the second call receives all remaining 7 colors.
                                                 If udtColor.NumColors <= 5 Then
                                                     CreateColorPaletteTable(udtColor.NumColors, udtColor.NumColors - 1, 0)
                                                 Else
                                                     CreateColorPaletteTable(5, 4, 0)
-                                                    CreateColorPaletteTable(udtColor.NumColors - 5, 4, 5)
+                                                    CreateColorPaletteTable(udtColor.NumColors - 5, udtColor.NumColors - 6, 5)
                                                 End If
                                             End If
                                         End If
@@ -401,16 +401,16 @@ Module modActiveTables
                                         AppendLineFeedText(1)
                                         udtColor.Name = udtFabric.ColorName
                                         LoadColorRecord()
+                                        iResult = udtColor.NumColors
                                         If iResult > 0 Then
-                                            iResult = udtColor.NumColors
                                             ' Up to five colors go in one table. More than five
                                             ' are split, for example 7 colors give (5, 4, 0) then
-                                            ' (2, 4, 5).
+                                            ' (2, 1, 5).
                                             If udtColor.NumColors <= 5 Then
                                                 CreateColorPaletteTable(udtColor.NumColors, udtColor.NumColors - 1, 0)
                                             Else
                                                 CreateColorPaletteTable(5, 4, 0)
-                                                CreateColorPaletteTable(udtColor.NumColors - 5, 4, 5)
+                                                CreateColorPaletteTable(udtColor.NumColors - 5, udtColor.NumColors - 6, 5)
                                             End If
                                         End If
                                     End If
@@ -547,15 +547,15 @@ Module modActiveTables
                                         AppendLineFeedText(1)
                                         udtColor.Name = udtNotion.ColorName
                                         LoadColorRecord()
+                                        iResult = udtColor.NumColors
                                         If iResult > 0 Then
-                                            iResult = udtColor.NumColors
                                             ' Up to five colors go in one table. For 9 colors the
-                                            ' calls are (5, 4, 0) and then (4, 4, 5).
+                                            ' calls are (5, 4, 0) and then (4, 3, 5).
                                             If udtColor.NumColors <= 5 Then
                                                 CreateColorPaletteTable(udtColor.NumColors, udtColor.NumColors - 1, 0)
                                             Else
                                                 CreateColorPaletteTable(5, 4, 0)
-                                                CreateColorPaletteTable(udtColor.NumColors - 5, 4, 5)
+                                                CreateColorPaletteTable(udtColor.NumColors - 5, udtColor.NumColors - 6, 5)
                                             End If
                                         End If
                                     End If

@@ -104,14 +104,14 @@ Module modReportSummaries
                 ' Palettes are drawn at most five colours to a table. Up to five colours make one
                 ' table; for 3 colours the call is (3, 2, 0). With more than five, the first table
                 ' takes five colours and a second takes the rest from index 5; for 8 colours the
-                ' calls are (5, 4, 0) then (3, 4, 5). Only these two tables are built, whatever
+                ' calls are (5, 4, 0) then (3, 2, 5). Only these two tables are built, whatever
                 ' the count.
                 If iColorCount > 0 Then
                     If udtColor.NumColors <= 5 Then
                         CreateColorPaletteTable(udtColor.NumColors, (udtColor.NumColors - 1), 0)
                     Else
                         CreateColorPaletteTable(5, 4, 0)
-                        CreateColorPaletteTable(udtColor.NumColors - 5, 4, 5)
+                        CreateColorPaletteTable(udtColor.NumColors - 5, udtColor.NumColors - 6, 5)
                     End If
                 End If
             End If
@@ -351,7 +351,7 @@ Module modReportSummaries
                         CreateColorPaletteTable(udtColor.NumColors, (udtColor.NumColors - 1), 0)
                     Else
                         CreateColorPaletteTable(5, 4, 0)
-                        CreateColorPaletteTable(udtColor.NumColors - 5, 4, 5)
+                        CreateColorPaletteTable(udtColor.NumColors - 5, udtColor.NumColors - 6, 5)
                     End If
                 End If
             End If
@@ -482,7 +482,7 @@ Module modReportSummaries
                         CreateColorPaletteTable(udtColor.NumColors, (udtColor.NumColors - 1), 0)
                     Else
                         CreateColorPaletteTable(5, 4, 0)
-                        CreateColorPaletteTable(udtColor.NumColors - 5, 4, 5)
+                        CreateColorPaletteTable(udtColor.NumColors - 5, udtColor.NumColors - 6, 5)
                     End If
                 End If
             End If

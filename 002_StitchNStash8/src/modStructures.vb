@@ -29,6 +29,11 @@ Module modStructures
     Friend udtVendor As NewVendor
     Friend udtImage As NewImage
     Friend udtNotes As NewNotes
+    ''' <summary>
+    ''' The report text styles, dividers and margins. SetInitialReportSettings fills the styles
+    ''' and dividers; frmReport sets the margins before each page setup.
+    ''' </summary>
+    Friend udtGuideText As NewGuideText
 
     Friend udtBookSettings As NewBookSettings
     Friend udtEmbroiderySettings As NewEmbroiderySettings
@@ -245,6 +250,36 @@ Module modStructures
         Dim formMainPt As System.Drawing.Point
         Dim formHelpSize As System.Drawing.Size
         Dim formHelpPt As System.Drawing.Point
+    End Structure
+    Friend Structure NewGuideText
+        Dim sSectionTitleFont As String
+        Dim sStepLabelFont As String
+        Dim sBodyFont As String
+        Dim sTableBodyFont As String
+        Dim sBulletFont As String
+        Dim SectionTitleFontSize As Single
+        Dim StepLabelFontSize As Single
+        Dim BodyFontSize As Single
+        Dim TableBodyFontSize As Single
+        Dim BulletFontSize As Single
+        Dim SectionDividerFontSize As Single
+        Dim cSectionTitleColor As System.Drawing.Color
+        Dim cStepLabelColor As System.Drawing.Color
+        Dim cBodyColor As System.Drawing.Color
+        Dim cTableBodyColor As System.Drawing.Color
+        Dim cBulletColor As System.Drawing.Color
+        Dim cSectionDividerColor As System.Drawing.Color
+        Dim BulletSymbol As Integer
+        Dim iSectionDividerStyle As Integer
+        Dim IncludeSectionDividers As Boolean
+        ''' <summary>
+        ''' Page margins, read by SetRTFPageStyle in the page's unit (millimetres when metric, else
+        ''' inches).
+        ''' </summary>
+        Dim marginLeft As Single
+        Dim marginRight As Single
+        Dim marginTop As Single
+        Dim marginBottom As Single
     End Structure
     Friend Structure NewImage
         Dim Resize As Boolean
