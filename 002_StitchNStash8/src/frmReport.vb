@@ -38,7 +38,7 @@ Public Class frmReport
         GetReportsFilePath(sImagePath)
         If giReportType = modEnumerations.ReportTypeEnum.Active Then gsReportName = "Active " & gsStashType
         Dim sFile As String = gsReportPath & gsReportName & ".docx"
-        If File.Exists(sFile) Then Kill(sFile)
+        If File.Exists(sFile) Then File.Delete(sFile)
 
         Dim bActive As Boolean = (giReportType = modEnumerations.ReportTypeEnum.Active)
         Select Case giWelcomeFlag

@@ -62,14 +62,11 @@ Module modActiveTables
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
-                    ' Or does not short-circuit, so the CStr calls in the filter tests run even
-                    ' when a filter is "All". A null Category, Company or ColorFamily makes CStr
-                    ' throw, which ends the whole report through the catch block.
                     If Not DBNull.Value.Equals(drwCurrent("Active")) Then
                         If CBool(drwCurrent("Active")) Or udtShow.ShowView = "Show All" Then
-                            If CStr(drwCurrent("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
-                                If CStr(drwCurrent("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
-                                    If CStr(drwCurrent("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
+                            If FieldText(drwCurrent, "Category") = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                                If FieldText(drwCurrent, "Company") = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
+                                    If FieldText(drwCurrent, "ColorFamily") = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
                                         ' The record is cleared before loading so that values from
                                         ' the previously printed row do not appear when the load
                                         ' leaves a field unset.
@@ -206,9 +203,7 @@ Module modActiveTables
                     drwCurrent = dtbData.Rows(X)
                     If Not DBNull.Value.Equals(drwCurrent("Active")) Then
                         If CBool(drwCurrent("Active")) Or udtShow.ShowView = "Show All" Then
-                            ' A null Type makes CStr throw even when the filter is "All", because
-                            ' Or evaluates both sides.
-                            If CStr(drwCurrent("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
+                            If FieldText(drwCurrent, "Type") = udtShow.ShowType Or udtShow.ShowType = "All" Then
                                 ' The record is cleared first so that fields the load does not set
                                 ' do not keep the previous equipment's values.
                                 ClearRecords("Equipment")
@@ -304,9 +299,8 @@ Module modActiveTables
         Dim daData As SqlCeDataAdapter
         Dim iCount As Integer
 
-        ' This Catch takes only SqlException. Any other exception, such as an InvalidCastException
-        ' from CStr on a null filter column or an error from the document calls, reaches the
-        ' caller. Finally still disposes the table in that case.
+        ' This Catch takes only SqlException. Any other exception, such as an error from the
+        ' document calls, reaches the caller. Finally still disposes the table in that case.
         Try
             ' Create the new document server.
             richEditDocumentServer = New RichEditDocumentServer()
@@ -327,10 +321,8 @@ Module modActiveTables
                     drwCurrent = dtbData.Rows(X)
                     If Not DBNull.Value.Equals(drwCurrent("Active")) Then
                         If CBool(drwCurrent("Active")) Or udtShow.ShowView = "Show All" Then
-                            ' A null Construction or ColorFamily throws from CStr even under
-                            ' "All", because Or evaluates both sides.
-                            If CStr(drwCurrent("Construction")) = udtShow.ShowConstruction Or udtShow.ShowConstruction = "All" Then
-                                If CStr(drwCurrent("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
+                            If FieldText(drwCurrent, "Construction") = udtShow.ShowConstruction Or udtShow.ShowConstruction = "All" Then
+                                If FieldText(drwCurrent, "ColorFamily") = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
                                     ' The record and udtColor.Name are cleared before each load so
                                     ' nothing carries over from the previous fabric.
                                     ClearRecords("Fabrics")
@@ -473,12 +465,10 @@ Module modActiveTables
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
-                    ' A null Construction or ColorFamily makes CStr throw even when its filter is
-                    ' "All", which ends the report through the catch block.
                     If Not DBNull.Value.Equals(drwCurrent("Active")) Then
                         If CBool(drwCurrent("Active")) Or udtShow.ShowView = "Show All" Then
-                            If CStr(drwCurrent("Construction")) = udtShow.ShowConstruction Or udtShow.ShowConstruction = "All" Then
-                                If CStr(drwCurrent("ColorFamily")) = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
+                            If FieldText(drwCurrent, "Construction") = udtShow.ShowConstruction Or udtShow.ShowConstruction = "All" Then
+                                If FieldText(drwCurrent, "ColorFamily") = udtShow.ShowColorFamily Or udtShow.ShowColorFamily = "All" Then
                                     ' Clearing also resets udtColor.Name, so a notion without a
                                     ' palette does not reuse the previous one.
                                     ClearRecords("Notions")
@@ -620,11 +610,9 @@ Module modActiveTables
                     drwCurrent = dtbData.Rows(X)
                     If Not DBNull.Value.Equals(drwCurrent("Active")) Then
                         If CBool(drwCurrent("Active")) Or udtShow.ShowView = "Show All" Then
-                            ' Or evaluates both sides, so a null Company, Category or BodyType
-                            ' throws from CStr even under "All".
-                            If CStr(drwCurrent("Company")) = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
-                                If CStr(drwCurrent("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
-                                    If CStr(drwCurrent("BodyType")) = udtShow.ShowBodyType Or udtShow.ShowBodyType = "All" Then
+                            If FieldText(drwCurrent, "Company") = udtShow.ShowCompany Or udtShow.ShowCompany = "All" Then
+                                If FieldText(drwCurrent, "Category") = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                                    If FieldText(drwCurrent, "BodyType") = udtShow.ShowBodyType Or udtShow.ShowBodyType = "All" Then
                                         ' The record is cleared first so nothing carries over from
                                         ' the previous pattern.
                                         ClearRecords("Patterns")
@@ -754,8 +742,7 @@ Module modActiveTables
                     drwCurrent = dtbData.Rows(X)
                     If Not DBNull.Value.Equals(drwCurrent("Active")) Then
                         If CBool(drwCurrent("Active")) Or udtShow.ShowView = "Show All" Then
-                            ' A null Type throws from CStr even when the filter is "All".
-                            If CStr(drwCurrent("Type")) = udtShow.ShowType Or udtShow.ShowType = "All" Then
+                            If FieldText(drwCurrent, "Type") = udtShow.ShowType Or udtShow.ShowType = "All" Then
                                 ' The record is cleared first so fields the load does not set do
                                 ' not keep the previous project's values.
                                 ClearRecords("Projects")
@@ -846,14 +833,12 @@ Module modActiveTables
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
                     If Not DBNull.Value.Equals(drwCurrent("Active")) Then
-                        ' A null value in any of the five filter columns throws from CStr even
-                        ' when that filter is "All".
                         If CBool(drwCurrent("Active")) Or udtShow.ShowView = "Show All" Then
-                            If CStr(drwCurrent("Category")) = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
-                                If CStr(drwCurrent("Authors")) = udtShow.ShowAuthor Or udtShow.ShowAuthor = "All" Then
-                                    If CStr(drwCurrent("Publisher")) = udtShow.ShowPublisher Or udtShow.ShowPublisher = "All" Then
-                                        If CStr(drwCurrent("Subject")) = udtShow.ShowSubject Or udtShow.ShowSubject = "All" Then
-                                            If CStr(drwCurrent("Format")) = udtShow.ShowFormats Or udtShow.ShowFormats = "All" Then
+                            If FieldText(drwCurrent, "Category") = udtShow.ShowCategory Or udtShow.ShowCategory = "All" Then
+                                If FieldText(drwCurrent, "Authors") = udtShow.ShowAuthor Or udtShow.ShowAuthor = "All" Then
+                                    If FieldText(drwCurrent, "Publisher") = udtShow.ShowPublisher Or udtShow.ShowPublisher = "All" Then
+                                        If FieldText(drwCurrent, "Subject") = udtShow.ShowSubject Or udtShow.ShowSubject = "All" Then
+                                            If FieldText(drwCurrent, "Format") = udtShow.ShowFormats Or udtShow.ShowFormats = "All" Then
                                                 ' This key must match the Case label in
                                                 ' ClearRecords; the table name "Books" would match
                                                 ' nothing and clear nothing.

@@ -33,7 +33,7 @@ Module modSummaries
                 ' Deleting first means the Exists check after the Select only sees a file written
                 ' in this run. A page left from an earlier run is then never shown when no routine
                 ' writes one.
-                Kill(sFile)
+                System.IO.File.Delete(sFile)
             End If
 
             ' A value matching none of these cases writes no file, so webPrint is not navigated.
