@@ -220,7 +220,7 @@ Partial Public Class frmNotions
                 ' in the image folder; otherwise the box stays empty.
                 If System.IO.File.Exists(sImagePath & udtNotion.Image1) = True Then
 
-                    picPhoto1.Load(sImagePath & udtNotion.Image1)
+                    picPhoto1.Image = LoadImageFile(sImagePath & udtNotion.Image1)
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
 
                 End If
@@ -234,7 +234,7 @@ Partial Public Class frmNotions
 
                 If System.IO.File.Exists(sImagePath & udtNotion.Image2) = True Then
 
-                    picPhoto2.Load(sImagePath & udtNotion.Image2)
+                    picPhoto2.Image = LoadImageFile(sImagePath & udtNotion.Image2)
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
 
                 End If
@@ -384,16 +384,21 @@ Partial Public Class frmNotions
         iResponse = CustomBox(sMsg, 2)
         If iResponse <> 2 Then Exit Sub
 
+        ' The image names are copied first, because ClearNotionRecord empties Image1 and Image2.
+        Dim sImage1 As String = udtNotion.Image1
+        Dim sImage2 As String = udtNotion.Image2
         DeleteNotionsRecord()
         ' ClearNotionRecord keeps udtNotion.Name, so the report file names below can still be
         ' built from it.
         ClearNotionRecord()
 
         'delete any files
-        If File.Exists(sReportPath & udtNotion.Name & ".pdf") = True Then Kill(sReportPath & udtNotion.Name & ".pdf")
-        If File.Exists(sReportPath & udtNotion.Name & ".docx") = True Then Kill(sReportPath & udtNotion.Name & ".docx")
-        If File.Exists(sImagePath & udtNotion.Image1) = True Then Kill(sImagePath & udtNotion.Image1)
-        If File.Exists(sImagePath & udtNotion.Image2) = True Then Kill(sImagePath & udtNotion.Image2)
+        GetReportsFilePath(sImagePath)
+        If File.Exists(gsReportPath & udtNotion.Name & ".html") = True Then Kill(gsReportPath & udtNotion.Name & ".html")
+        If File.Exists(gsReportPath & udtNotion.Name & ".pdf") = True Then Kill(gsReportPath & udtNotion.Name & ".pdf")
+        If File.Exists(gsReportPath & udtNotion.Name & ".docx") = True Then Kill(gsReportPath & udtNotion.Name & ".docx")
+        If File.Exists(sImagePath & sImage1) = True Then Kill(sImagePath & sImage1)
+        If File.Exists(sImagePath & sImage2) = True Then Kill(sImagePath & sImage2)
 
     End Sub
 

@@ -10,6 +10,8 @@ Public Class frmVendors
     Dim bRecordSaved As Boolean
     Dim sReportPath As String
     Dim sImagePath As String
+    ' The stash type of the screen this form was opened over, given back on Done.
+    Dim sCallerStashType As String
     Private Sub frmVendors_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Handlers test bIsLoading, so the control changes below do not write back to
@@ -24,6 +26,7 @@ Public Class frmVendors
 
             ' The stash type is set before the arrays load and is later used in the report footer,
             ' e.g. "Active Sources".
+            sCallerStashType = gsStashType
             gsStashType = "Sources"
             LoadSourceArrays()
             LoadVendorsListBox()
@@ -110,6 +113,7 @@ Public Class frmVendors
             udtVendor.URL = String.Empty
             udtVendor.Notes = String.Empty
             udtVendor.VendorActive = True
+            chkVendorActive.Checked = True
 
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
@@ -216,7 +220,7 @@ Public Class frmVendors
 
             'Extra check needed in case user clicks the Save button
             'before navigating away from the description control
-            udtVendor.DateEntered = dtDateEntered.Text.ToString
+            udtVendor.DateEntered = dtDateEntered.Value.ToShortDateString
 
             ' The name is stored after ReplaceInvalidSearchChars, not as typed, and the
             ' existing-record check below runs after it.
@@ -284,17 +288,19 @@ Public Class frmVendors
             sMsg = "This command CANNOT be undone.  Delete vendor record " & udtVendor.Name & "?"
             iResponse = (CustomBox(sMsg, 2))
             If iResponse = 2 Then
+                ' The name is kept for the report files, because ClearSourceRecord empties it.
+                Dim sName As String = udtVendor.Name
                 DeleteVendorRecord()
                 ClearSourceRecord()
                 GetReportsFilePath(sImagePath)
-                If File.Exists(sReportPath & udtVendor.Name & ".docx") Then
-                    Kill(sReportPath & udtVendor.Name & ".docx")
+                If File.Exists(gsReportPath & sName & ".docx") Then
+                    Kill(gsReportPath & sName & ".docx")
                 End If
-                If File.Exists(sReportPath & udtVendor.Name & ".pdf") Then
-                    Kill(sReportPath & udtVendor.Name & ".pdf")
+                If File.Exists(gsReportPath & sName & ".pdf") Then
+                    Kill(gsReportPath & sName & ".pdf")
                 End If
-                If File.Exists(sReportPath & udtVendor.Name & ".html") Then
-                    Kill(sReportPath & udtVendor.Name & ".html")
+                If File.Exists(gsReportPath & sName & ".html") Then
+                    Kill(gsReportPath & sName & ".html")
                 End If
                 bRecordSaved = False
             End If
@@ -327,6 +333,9 @@ Public Class frmVendors
             Case Else
                 'do nothing	
         End Select
+        ' The screen below gets its own stash type back, so its summary and report files go to
+        ' its own folder.
+        gsStashType = sCallerStashType
         Call LoadVendorsComboBox()
     End Sub
     Private Sub btnReports_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnPrint.ItemClick, btnPrintAll.ItemClick
