@@ -54,6 +54,7 @@ Partial Public Class frmPublications
             LoadBookFormatsCombo()
             LoadBookSettings()
             GetReportsFilePath(sImagePath)
+            sReportPath = gsReportPath
 
             ' This runs while bIsLoading is True, so chkExpand_CheckedChanged exits and the tree
             ' is expanded or collapsed explicitly below.
@@ -145,7 +146,7 @@ Partial Public Class frmPublications
             ' Otherwise the box stays empty and its zoom button stays disabled by ClearBookRecord.
             If udtBook.Image1 <> String.Empty Then
                 If File.Exists(sImagePath & udtBook.Image1) Then
-                    picPhoto1.Load(sImagePath & udtBook.Image1)
+                    picPhoto1.Image = LoadImageFile(sImagePath & udtBook.Image1)
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom1.Enabled = True
                 End If
@@ -153,7 +154,7 @@ Partial Public Class frmPublications
 
             If udtBook.Image2 <> String.Empty Then
                 If File.Exists(sImagePath & udtBook.Image2) Then
-                    picPhoto2.Load(sImagePath & udtBook.Image2)
+                    picPhoto2.Image = LoadImageFile(sImagePath & udtBook.Image2)
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom2.Enabled = True
                 End If
@@ -161,7 +162,7 @@ Partial Public Class frmPublications
 
             If udtBook.Image3 <> String.Empty Then
                 If File.Exists(sImagePath & udtBook.Image3) Then
-                    picPhoto3.Load(sImagePath & udtBook.Image3)
+                    picPhoto3.Image = LoadImageFile(sImagePath & udtBook.Image3)
                     picPhoto3.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom3.Enabled = True
                 End If
@@ -169,7 +170,7 @@ Partial Public Class frmPublications
 
             If udtBook.Image4 <> String.Empty Then
                 If File.Exists(sImagePath & udtBook.Image4) Then
-                    picPhoto4.Load(sImagePath & udtBook.Image4)
+                    picPhoto4.Image = LoadImageFile(sImagePath & udtBook.Image4)
                     picPhoto4.SizeMode = PictureBoxSizeMode.Zoom
                     btnPicZoom4.Enabled = True
                 End If
@@ -358,6 +359,14 @@ Partial Public Class frmPublications
                 Exit Sub
             End If
 
+            ' A tree click sets only the name, so the image names are read from the selected
+            ' record's row, and copied before ClearBookRecord empties them.
+            If CheckForBookRecord() Then LoadBookRecord()
+            Dim sImage1 As String = udtBook.Image1
+            Dim sImage2 As String = udtBook.Image2
+            Dim sImage3 As String = udtBook.Image3
+            Dim sImage4 As String = udtBook.Image4
+
             ' ClearBookRecord does not reset udtBook.Name, so the report file names below still
             ' use the deleted title.
             DeleteBookRecord()
@@ -374,20 +383,20 @@ Partial Public Class frmPublications
                 Kill(sReportPath & udtBook.Name & ".docx")
             End If
 
-            If File.Exists(sImagePath & udtBook.Image1) Then
-                Kill(sImagePath & udtBook.Image1)
+            If File.Exists(sImagePath & sImage1) Then
+                Kill(sImagePath & sImage1)
             End If
 
-            If File.Exists(sImagePath & udtBook.Image2) Then
-                Kill(sImagePath & udtBook.Image2)
+            If File.Exists(sImagePath & sImage2) Then
+                Kill(sImagePath & sImage2)
             End If
 
-            If File.Exists(sImagePath & udtBook.Image3) Then
-                Kill(sImagePath & udtBook.Image3)
+            If File.Exists(sImagePath & sImage3) Then
+                Kill(sImagePath & sImage3)
             End If
 
-            If File.Exists(sImagePath & udtBook.Image4) Then
-                Kill(sImagePath & udtBook.Image4)
+            If File.Exists(sImagePath & sImage4) Then
+                Kill(sImagePath & sImage4)
             End If
 
         Catch ex As Exception
@@ -469,6 +478,11 @@ Partial Public Class frmPublications
     End Sub
     Private Sub btnVendors_Click(sender As Object, e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
+        ' frmVendors leaves gsStashType at "Sources" and takes the report path and the module
+        ' control references for itself; this screen takes them back.
+        gsStashType = "Publications"
+        LoadPublicationArrays()
+        GetReportsFilePath(sImagePath)
     End Sub
 
     ''' <summary>

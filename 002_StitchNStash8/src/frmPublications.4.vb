@@ -378,7 +378,10 @@ Partial Public Class frmPublications
     End Sub
 
     Private Sub btnCopyNotes_Click(sender As Object, e As EventArgs) Handles btnCopyNotes.Click
-        Clipboard.SetText(rtfNotes.Text)
+        ' Clipboard.SetText throws on an empty string, hence the guard.
+        If rtfNotes.Text <> String.Empty Then
+            Clipboard.SetText(rtfNotes.Text)
+        End If
     End Sub
 
     Private Sub btnReports_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnPrint.ItemClick, btnPrintAll.ItemClick, btnPrintBlank.ItemClick

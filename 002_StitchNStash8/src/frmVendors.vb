@@ -313,6 +313,9 @@ Public Class frmVendors
     End Sub
     Private Sub btnDone_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnDone.ItemClick
 
+        ' Opened with ShowDialog from a stash screen: on Mono a dialog disposed without being
+        ' closed leaves every other window disabled, so it is closed first.
+        Me.Close()
         Me.Dispose()
         ' When the welcome screen is reopened the method exits early, so LoadVendorsComboBox runs
         ' only on the other path.
