@@ -244,9 +244,6 @@ Public Class frmColors
         Dim Index As Integer
 
         'Clean up and close form
-        ' Close ends the dialog first (under Mono a dialog that is only disposed leaves the screen
-        ' below it disabled).
-        Me.Close()
         Me.Dispose()
 
         ' A click in the list changes only udtColor.Name, so the palette of that name is read
@@ -279,7 +276,6 @@ Public Class frmColors
     'PURPOSE:  Close form
     Private Sub btnCancel_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCancel.ItemClick
         'Clean up and close form
-        Me.Close()
         Me.Dispose()
     End Sub
 #End Region
