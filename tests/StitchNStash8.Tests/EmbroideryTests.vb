@@ -49,36 +49,12 @@ Public Class EmbroideryTests
             Invoke(frm.tvEmbroidery, {New TreeNodeMouseClickEventArgs(frm.tvEmbroidery.Nodes(sName), MouseButtons.Left, iClicks, 0, 0)})
     End Sub
 
-    ''' <summary>Runs act once the next modal window's loop is running.</summary>
-    Private Shared Sub WhenModal(act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               act()
-                           End Sub
-        t.Start()
-    End Sub
-
     ''' <summary>Clicks photo slot iSlot's Open button and picks sFile in its file dialog.</summary>
     Private Sub OpenPhoto(iSlot As Integer, sFile As String)
-        ' An empty folder to start in: Mono's dialog hangs on closing while it draws thumbnails.
-        frm.CD1.InitialDirectory = Path.Combine(gsSystemPath, "Help")
-        WhenModal(Sub()
-                      Dim fl = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                      CType(GetType(FileDialog).GetField("fileNameComboBox", fl).GetValue(frm.CD1), ComboBox).Text = sFile
-                      CType(GetType(FileDialog).GetField("openSaveButton", fl).GetValue(frm.CD1), Button).PerformClick()
-                  End Sub)
+        PickFileWhenModal(frm.CD1, sFile)
         frm.tabAll.SelectedTabPage = frm.tabAll.TabPages(iSlot - 1)
         If iSlot = 1 Then frm.btnPicOpen1.PerformClick() Else frm.btnPicOpen2.PerformClick()
     End Sub
-
-    Private Shared Function NewPicture() As String
-        Dim sFile As String = Path.Combine(gsSystemPath, "photo.png")
-        Using bmp As New Bitmap(400, 300)
-            bmp.Save(sFile, Imaging.ImageFormat.Png)
-        End Using
-        Return sFile
-    End Function
 
     '**************************************************************** Jobs
 

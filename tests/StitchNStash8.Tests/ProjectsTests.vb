@@ -32,46 +32,12 @@ Public Class ProjectsTests
         InsertRecord("Projects", "Name", sName, "Active", bActive, "Type", sType, "Pattern", "Vogue 9")
     End Sub
 
-    ''' <summary>Runs act once the next modal window's loop is running.</summary>
-    Private Shared Sub WhenModal(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               act()
-                           End Sub
-        t.Start()
-    End Sub
-
     ''' <summary>Clicks photo slot iSlot's Open button and picks sFile in its file dialog.</summary>
     Private Shared Sub OpenPhoto(frm As frmProjects, iSlot As Integer, sFile As String)
-        ' An empty folder to start in: Mono's dialog hangs on closing while it draws thumbnails.
-        frm.CD1.InitialDirectory = Path.Combine(gsSystemPath, "Help")
-        WhenModal(Sub()
-                      Dim fl = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                      CType(GetType(FileDialog).GetField("fileNameComboBox", fl).GetValue(frm.CD1), ComboBox).Text = sFile
-                      CType(GetType(FileDialog).GetField("openSaveButton", fl).GetValue(frm.CD1), Button).PerformClick()
-                  End Sub)
+        PickFileWhenModal(frm.CD1, sFile)
         frm.tabAll.SelectedTabPage = frm.tabAll.TabPages(iSlot - 1)
         CType(frm.Controls.Find("btnPicOpen" & iSlot, True)(0), Button).PerformClick()
     End Sub
-
-    Private Shared Function NewPicture() As String
-        Dim sFile As String = Path.Combine(gsSystemPath, "photo.png")
-        Using bmp As New Bitmap(400, 300)
-            bmp.Save(sFile, Imaging.ImageFormat.Png)
-        End Using
-        Return sFile
-    End Function
-
-    ''' <summary>Raises the tree's NodeMouseClick on node, as a click on it does.</summary>
-    Private Shared Sub ClickNode(tv As TreeView, node As TreeNode)
-        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-            Invoke(tv, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
-    End Sub
-
-    Private Shared Function Names(tv As TreeView) As String
-        Return String.Join(",", tv.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-    End Function
 
     Private Shared Function ProjectFile(sName As String) As String
         Return Path.Combine(gsSystemPath, "Projects", sName)

@@ -1,3 +1,4 @@
+Imports System.Drawing
 ''' <summary>
 ''' A fresh program folder for the tests, with both databases made from the shipped schemas, and
 ''' every message box answered at once (OK/No unless a test sets Reply) with its text kept.
@@ -47,6 +48,47 @@ Public Module TestProgram
             dlg.BeginInvoke(New MethodInvoker(AddressOf btn.PerformClick))
         End If
     End Sub
+
+    ''' <summary>Runs act once the next modal window's loop is running.</summary>
+    Public Sub WhenModal(ByVal act As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               act()
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Picks sFile in dlg once it is shown.</summary>
+    Public Sub PickFileWhenModal(ByVal dlg As FileDialog, ByVal sFile As String)
+        ' An empty folder to start in: Mono's dialog hangs on closing while it draws thumbnails.
+        dlg.InitialDirectory = Path.Combine(gsSystemPath, "Help")
+        WhenModal(Sub()
+                      Dim fl = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                      CType(GetType(FileDialog).GetField("fileNameComboBox", fl).GetValue(dlg), ComboBox).Text = sFile
+                      CType(GetType(FileDialog).GetField("openSaveButton", fl).GetValue(dlg), Button).PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>A 400 x 300 picture in the program folder.</summary>
+    Public Function NewPicture() As String
+        Dim sFile As String = Path.Combine(gsSystemPath, "photo.png")
+        Using bmp As New Bitmap(400, 300)
+            bmp.Save(sFile, Imaging.ImageFormat.Png)
+        End Using
+        Return sFile
+    End Function
+
+    ''' <summary>Raises the tree's NodeMouseClick on node, as a click on it does.</summary>
+    Public Sub ClickNode(ByVal tv As TreeView, ByVal node As TreeNode)
+        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(tv, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
+    End Sub
+
+    ''' <summary>The texts of the tree's top nodes, joined by commas.</summary>
+    Public Function Names(ByVal tv As TreeView) As String
+        Return String.Join(",", tv.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+    End Function
 
     ''' <summary>Raises a toolbar item's ItemClick as a click on it does.</summary>
     Public Sub ClickItem(ByVal item As DevExpress.XtraBars.BarButtonItem)
