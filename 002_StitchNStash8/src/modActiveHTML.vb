@@ -77,8 +77,7 @@ Module modActiveHTML
         Dim udtOpen As NewMaterial = udtFabric
         Try
             StartPage("Fabric Records")
-            For Each sName As String In GetActiveNames("Fabrics", udtShow.ShowView = "Show All",
-                                                       "Construction", udtShow.ShowConstruction, "ColorFamily", udtShow.ShowColorFamily)
+            For Each sName As String In GetNames(GetFilteredTable("Fabrics", "Construction", udtShow.ShowConstruction, "ColorFamily", udtShow.ShowColorFamily))
                 ClearRecords("Fabrics")
                 udtFabric.Name = sName
                 LoadFabricRecord()
@@ -95,9 +94,8 @@ Module modActiveHTML
         Try
             StartPage("Notion Records")
             ' The Notions screen also filters on Type (as the gallery does).
-            For Each sName As String In GetActiveNames("Notions", udtShow.ShowView = "Show All",
-                                                       "Construction", udtShow.ShowConstruction, "Type", udtShow.ShowType,
-                                                       "ColorFamily", udtShow.ShowColorFamily)
+            For Each sName As String In GetNames(GetFilteredTable("Notions", "Construction", udtShow.ShowConstruction, "Type", udtShow.ShowType,
+                                                       "ColorFamily", udtShow.ShowColorFamily))
                 ClearRecords("Notions")
                 udtNotion.Name = sName
                 LoadNotionsRecord()
@@ -113,9 +111,8 @@ Module modActiveHTML
         Dim udtOpen As NewEmbroidery = udtEmbroidery
         Try
             StartPage("Embroidery Records")
-            For Each sName As String In GetActiveNames("Embroidery", udtShow.ShowView = "Show All",
-                                                       "Category", udtShow.ShowCategory, "Company", udtShow.ShowCompany,
-                                                       "ColorFamily", udtShow.ShowColorFamily)
+            For Each sName As String In GetNames(GetFilteredTable("Embroidery", "Category", udtShow.ShowCategory, "Company", udtShow.ShowCompany,
+                                                       "ColorFamily", udtShow.ShowColorFamily))
                 ClearRecords("Embroidery")
                 udtEmbroidery.Name = sName
                 LoadEmbroideryRecord()
@@ -131,7 +128,7 @@ Module modActiveHTML
         Dim udtOpen As NewEquipInfo = udtEquipment
         Try
             StartPage("Equipment Records")
-            For Each sName As String In GetActiveNames("Equipment", udtShow.ShowView = "Show All", "Type", udtShow.ShowType)
+            For Each sName As String In GetNames(GetFilteredTable("Equipment", "Type", udtShow.ShowType))
                 ClearRecords("Equipment")
                 udtEquipment.Name = sName
                 LoadEquipmentRecord()
@@ -147,9 +144,8 @@ Module modActiveHTML
         Dim udtOpen As NewPatternInfo = udtPattern
         Try
             StartPage("Pattern Records")
-            For Each sName As String In GetActiveNames("Patterns", udtShow.ShowView = "Show All",
-                                                       "Company", udtShow.ShowCompany, "Category", udtShow.ShowCategory,
-                                                       "BodyType", udtShow.ShowBodyType)
+            For Each sName As String In GetNames(GetFilteredTable("Patterns", "Company", udtShow.ShowCompany, "Category", udtShow.ShowCategory,
+                                                       "BodyType", udtShow.ShowBodyType))
                 ClearRecords("Patterns")
                 udtPattern.Name = sName
                 LoadPatternRecord()
@@ -165,10 +161,9 @@ Module modActiveHTML
         Dim udtOpen As NewBook = udtBook
         Try
             StartPage("Publication Records")
-            For Each sName As String In GetActiveNames("Books", udtShow.ShowView = "Show All",
-                                                       "Category", udtShow.ShowCategory, "Authors", udtShow.ShowAuthor,
+            For Each sName As String In GetNames(GetFilteredTable("Books", "Category", udtShow.ShowCategory, "Authors", udtShow.ShowAuthor,
                                                        "Publisher", udtShow.ShowPublisher, "Subject", udtShow.ShowSubject,
-                                                       "Format", udtShow.ShowFormats)
+                                                       "Format", udtShow.ShowFormats))
                 ClearRecords("Publications")
                 udtBook.Name = sName
                 LoadBookRecord()
@@ -184,7 +179,7 @@ Module modActiveHTML
         Dim udtOpen As NewProjectInfo = udtProject
         Try
             StartPage("Project Records")
-            For Each sName As String In GetActiveNames("Projects", udtShow.ShowView = "Show All", "Type", udtShow.ShowType)
+            For Each sName As String In GetNames(GetFilteredTable("Projects", "Type", udtShow.ShowType))
                 ClearRecords("Projects")
                 udtProject.Name = sName
                 LoadProjectRecord()
@@ -201,7 +196,7 @@ Module modActiveHTML
         Try
             StartPage("Source Records")
             ' Sources have no view: only active sources are listed (as ActiveSourcesWord does).
-            For Each sName As String In GetActiveNames("Sources", False)
+            For Each sName As String In GetNames(GetDataTable("SELECT * FROM Sources WHERE Active = 1 ORDER BY Name"))
                 ClearRecords("Sources")
                 udtVendor.Name = sName
                 LoadVendorRecord()
@@ -213,39 +208,12 @@ Module modActiveHTML
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Names of the rows of sTable that are active (or any row when bShowAll) and match every
-    ''' column/filter pair in sFilters; a filter of "All" lets any value through.
-    ''' </summary>
-    Private Function GetActiveNames(ByVal sTable As String, ByVal bShowAll As Boolean,
-                                    ByVal ParamArray sFilters() As String) As List(Of String)
-        Dim connData As New SqlCeConnection(gsMaterialsData)
-        Dim dtbData As New DataTable
-        Dim daData As SqlCeDataAdapter
-        Dim bPass As Boolean
+    ''' <summary>The Name of each row of recSet, in its order.</summary>
+    Private Function GetNames(ByVal recSet As DataTable) As List(Of String)
         Dim lstNames As New List(Of String)
-
-        Try
-            daData = New SqlCeDataAdapter("SELECT * FROM " & sTable, connData)
-            daData.Fill(dtbData)
-            For Each drwCurrent As DataRow In dtbData.Rows
-                If Not DBNull.Value.Equals(drwCurrent("Active")) Then
-                    bPass = CBool(drwCurrent("Active")) Or bShowAll
-                    For iIndex As Integer = 0 To sFilters.Length - 2 Step 2
-                        If sFilters(iIndex + 1) <> "All" Then
-                            If DBNull.Value.Equals(drwCurrent(sFilters(iIndex))) OrElse
-                                CStr(drwCurrent(sFilters(iIndex))) <> sFilters(iIndex + 1) Then bPass = False
-                        End If
-                    Next
-                    If bPass Then lstNames.Add(CStr(drwCurrent("Name")))
-                End If
-            Next
-        Catch ex As Exception
-            Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            GeneralError(sProcName, ex)
-        Finally
-            dtbData.Dispose()
-        End Try
+        For Each drwCurrent As DataRow In recSet.Rows
+            lstNames.Add(CStr(drwCurrent("Name")))
+        Next
         Return lstNames
     End Function
 #End Region
