@@ -242,11 +242,6 @@ Partial Public Class frmEmbroidery
 
     Private Sub btnVendors_Click(sender As Object, e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
-        ' frmVendors leaves gsStashType at "Sources" and takes the report path and the module
-        ' control references for itself; this screen takes them back.
-        gsStashType = "Embroidery"
-        LoadEmbroideryArrays()
-        GetReportsFilePath(sImagePath)
     End Sub
 
     Private Sub btnColors_Click(sender As Object, e As EventArgs) Handles btnColors.Click

@@ -280,11 +280,6 @@ Partial Public Class frmEquipment
     Private Sub btnVendors_Click(sender As System.Object, e As System.EventArgs) Handles btnVendors.Click
 
         frmVendors.ShowDialog()
-        ' The Sources screen sets gsStashType and the summary controls for itself; they are set
-        ' back to this screen's.
-        gsStashType = "Equipment"
-        LoadEquipmentArrays()
-        GetReportsFilePath(sImagePath)
 
     End Sub
 

@@ -407,9 +407,6 @@ Partial Public Class frmFabrics
 #Region "venodrs, colors"
     Private Sub btnVendors_Click(sender As Object, e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
-        ' Sources sets the stash type, and with it the report folder, to its own.
-        gsStashType = "Fabrics"
-        GetReportsFilePath(sImagePath)
     End Sub
 
     Private Sub btnColors_Click(sender As Object, e As EventArgs) Handles btnColors.Click

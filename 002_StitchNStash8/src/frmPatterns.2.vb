@@ -385,8 +385,6 @@ Partial Public Class frmPatterns
 #Region " pattern detail "
     Private Sub btnVendors_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
-        ' frmVendors sets gsStashType to "Sources"; the summary and file paths are this screen's again.
-        gsStashType = "Patterns"
     End Sub
 #End Region
 

@@ -478,11 +478,6 @@ Partial Public Class frmPublications
     End Sub
     Private Sub btnVendors_Click(sender As Object, e As EventArgs) Handles btnVendors.Click
         frmVendors.ShowDialog()
-        ' frmVendors leaves gsStashType at "Sources" and takes the report path and the module
-        ' control references for itself; this screen takes them back.
-        gsStashType = "Publications"
-        LoadPublicationArrays()
-        GetReportsFilePath(sImagePath)
     End Sub
 
     ''' <summary>

@@ -330,9 +330,10 @@ Public Class frmVendors
             Case Else
                 'do nothing	
         End Select
-        ' The screen below gets its own stash type back, so its summary and report files go to
-        ' its own folder.
+        ' The screen below gets its own stash type and report folder back, so its summary and
+        ' report files go to its own folder.
         gsStashType = sCallerStashType
+        GetReportsFilePath(sImagePath)
         Call LoadVendorsComboBox()
     End Sub
     Private Sub btnReports_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnPrint.ItemClick, btnPrintAll.ItemClick
