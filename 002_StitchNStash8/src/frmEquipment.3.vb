@@ -163,8 +163,10 @@ Partial Public Class frmEquipment
             ' Only a response of 2 deletes; any other answer leaves the record and its files
             ' alone.
             If iResponse = 2 Then
+                ' A tree click sets only the name, so the selected record's row is read first.
                 ' Image names are copied before ClearEquipmentRecord blanks Image1 and Image2;
                 ' without these copies the file deletes below would only see empty names.
+                If CheckForEquipmentRecord() Then LoadEquipmentRecord()
                 Dim sImage1 As String = udtEquipment.Image1
                 Dim sImage2 As String = udtEquipment.Image2
 

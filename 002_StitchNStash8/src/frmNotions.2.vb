@@ -222,6 +222,7 @@ Partial Public Class frmNotions
 
                     picPhoto1.Image = LoadImageFile(sImagePath & udtNotion.Image1)
                     picPhoto1.SizeMode = PictureBoxSizeMode.Zoom
+                    btnPicZoom1.Enabled = True
 
                 End If
 
@@ -236,6 +237,7 @@ Partial Public Class frmNotions
 
                     picPhoto2.Image = LoadImageFile(sImagePath & udtNotion.Image2)
                     picPhoto2.SizeMode = PictureBoxSizeMode.Zoom
+                    btnPicZoom2.Enabled = True
 
                 End If
             End If
@@ -384,7 +386,9 @@ Partial Public Class frmNotions
         iResponse = CustomBox(sMsg, 2)
         If iResponse <> 2 Then Exit Sub
 
-        ' The image names are copied first, because ClearNotionRecord empties Image1 and Image2.
+        ' A tree click sets only the name, so the selected record's row is read first; the image
+        ' names are copied from it, because ClearNotionRecord empties Image1 and Image2.
+        If CheckForNotionsRecord() Then LoadNotionsRecord()
         Dim sImage1 As String = udtNotion.Image1
         Dim sImage2 As String = udtNotion.Image2
         DeleteNotionsRecord()

@@ -311,7 +311,9 @@ Partial Public Class frmPatterns
             If iResponse = 2 Then
                 ' The record is removed first and the files afterwards, while udtPattern still
                 ' holds the deleted record's name and image paths; ClearPatternRecord has to stay
-                ' last because it empties those paths.
+                ' last because it empties those paths. A tree click sets only the name, so the
+                ' selected record's row is read first.
+                If CheckForPatternRecord() Then LoadPatternRecord()
                 DeletePatternRecord()
                 'delete reports if they exist
                 GetReportsFilePath(sImagePath)

@@ -258,6 +258,8 @@ Partial Public Class frmProjects
             ' record and its files alone.
             If iResponse = 2 Then
 
+                ' A tree click sets only the name, so the selected record's row is read first.
+                If CheckForProjectRecord() Then LoadProjectRecord()
                 DeleteProjectRecord()
 
                 If File.Exists(gsReportPath & udtProject.Name & ".pdf") Then

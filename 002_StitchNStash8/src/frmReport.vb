@@ -59,6 +59,8 @@ Public Class frmReport
             Case modEnumerations.ReportsEnum.Vendors
                 If bActive Then ActiveSourcesWord(sFile) Else SourcesRecordsWord(sFile)
         End Select
+        ' Later summaries and reports are of the open record again.
+        giReportType = modEnumerations.eReportType.OneItem
 
         If File.Exists(sFile) Then
             RTFLoadDocument(rtfEdit, sFile)

@@ -10,8 +10,9 @@ Public Class frmVendors
     Dim bRecordSaved As Boolean
     Dim sReportPath As String
     Dim sImagePath As String
-    ' The stash type of the screen this form was opened over, given back on Done.
+    ' The stash type and welcome flag of the screen this form was opened over, given back on Done.
     Dim sCallerStashType As String
+    Dim iCallerWelcomeFlag As Integer
     Private Sub frmVendors_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Handlers test bIsLoading, so the control changes below do not write back to
@@ -27,7 +28,9 @@ Public Class frmVendors
             ' The stash type is set before the arrays load and is later used in the report footer,
             ' e.g. "Active Sources".
             sCallerStashType = gsStashType
+            iCallerWelcomeFlag = giWelcomeFlag
             gsStashType = "Sources"
+            giWelcomeFlag = modEnumerations.ReportsEnum.Vendors
             LoadSourceArrays()
             LoadVendorsListBox()
 
@@ -322,7 +325,7 @@ Public Class frmVendors
         Me.Dispose()
         ' When the welcome screen is reopened the method exits early, so LoadVendorsComboBox runs
         ' only on the other path.
-        Select Case giWelcomeFlag
+        Select Case iCallerWelcomeFlag
             Case 7
                 frmWelcome.MdiParent = frmMain
                 frmWelcome.Show()
@@ -330,9 +333,10 @@ Public Class frmVendors
             Case Else
                 'do nothing	
         End Select
-        ' The screen below gets its own stash type and report folder back, so its summary and
-        ' report files go to its own folder.
+        ' The screen below gets its own stash type, welcome flag and report folder back, so its
+        ' summary and report files are of its own kind, in its own folder.
         gsStashType = sCallerStashType
+        giWelcomeFlag = iCallerWelcomeFlag
         GetReportsFilePath(sImagePath)
         Call LoadVendorsComboBox()
     End Sub

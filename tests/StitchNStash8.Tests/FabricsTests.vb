@@ -195,7 +195,7 @@ Public Class FabricsTests
         f.cboConstruction.Text = "Woven"
         f.txtWidth.Text = "60"
         ClickItem(f.btnSave)
-        Assert.True(File.Exists(gsSystemPath & "\Fabrics\Denim.html"))
+        Assert.Contains("Fabric Record: Denim", File.ReadAllText(gsSystemPath & "\Fabrics\Denim.html"))
         Assert.False(File.Exists(gsSystemPath & "\Sources\Fabric_Shop.html"))
     End Sub
 

@@ -275,6 +275,24 @@ Public Class NotionsTests
         Assert.False(File.Exists(sFile))
         Assert.Equal("", udtNotion.Image1)
         Assert.False(frm.btnPicZoom1.Enabled)
+
+        ' A notion opened after the clear shows its photo with Zoom on. Delete of a notion picked
+        ' in the tree, with Pin still open, removes the picked one's photo and keeps Pin's.
+        Dim sImages As String = gsSystemPath & "\Notions\Images\"
+        For Each sName As String In {"Pin", "Hook"}
+            ExecuteSQL("INSERT INTO Notions (Name, Active, Construction, Type, Image1) VALUES (@Name, 1, 'Metal', 'Pins', @Image)", "@Name", sName, "@Image", sName & "_1.png")
+            File.Copy(MakePhoto("p.png"), sImages & sName & "_1.png", True)
+        Next
+        LoadNotionsListBox()
+        ClickNode(frm.tvNotions, frm.tvNotions.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Pin"))
+        ClickItem(frm.btnOpen)
+        Assert.NotNull(frm.picPhoto1.Image)
+        Assert.True(frm.btnPicZoom1.Enabled)
+        ClickNode(frm.tvNotions, frm.tvNotions.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Hook"))
+        Reply = 2
+        ClickItem(frm.btnDelete)
+        Assert.False(File.Exists(sImages & "Hook_1.png"))
+        Assert.True(File.Exists(sImages & "Pin_1.png"))
     End Sub
 
     <Fact>

@@ -83,6 +83,15 @@ Public Class ReportsTests
         Assert.Contains("Fabric Record: Denim", ReportText())
         Assert.DoesNotContain("Old_Linen", ReportText())
         Assert.True(File.Exists(gsSystemPath & "\Fabrics\Active Fabrics.docx"))
+
+        ' Back on the screen, an opened record's summary is that record's page again.
+        Report().btnDone.PerformClick()
+        f = MyProject.Forms.frmFabrics
+        ClickNode(f.tvMaterials, f.tvMaterials.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Denim"))
+        ClickItem(f.btnOpen)
+        Dim sPage As String = File.ReadAllText(gsSystemPath & "\Fabrics\Denim.html")
+        Assert.Contains("Fabric Record: Denim", sPage)
+        Assert.DoesNotContain("Fabric Records", sPage)
     End Sub
 
     <Fact>
@@ -162,6 +171,25 @@ Public Class ReportsTests
 
         Report().btnDone.PerformClick()
         Assert.True(MyProject.Forms.frmVendors.Visible)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub SourcesOverFabrics_SummaryAndSelectedRecordAreTheSources()
+        InsertRecord("Sources", "Name", "Quilt_Barn", "Active", True)
+        Dim f As frmFabrics = OpenScreen(MyProject.Forms.frmFabrics, 0)
+        SaveFabric(f, "Denim", True)
+        FabricsTests.InModal(Of frmVendors)(Sub() f.btnVendors.PerformClick(),
+            Sub(v)
+                v.lstVendors.SelectedIndex = v.lstVendors.Items.IndexOf("Quilt_Barn")
+                ClickItem(v.btnOpen)
+                v.tabMain.SelectedTabPage = v.tabSummary
+                Assert.Contains("Source Record: Quilt_Barn", File.ReadAllText(gsSystemPath & "\Sources\Quilt_Barn.html"))
+                ClickItem(v.btnPrint)
+            End Sub)
+        Assert.StartsWith("Vendor Summary", ReportText())
+        Assert.Equal("Name: Quilt_Barn", TableRow(0, 0))
+        Assert.True(File.Exists(gsSystemPath & "\Sources\Quilt_Barn.docx"))
         Assert.Empty(Messages)
     End Sub
 
