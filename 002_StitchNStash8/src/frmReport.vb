@@ -98,6 +98,8 @@ Public Class frmReport
     ''' </summary>
     Private Sub btnDone_Click(sender As Object, e As EventArgs) Handles btnDone.Click
         Me.Dispose()
+        ' A stash screen that Sources was opened over gets back the summary controls this took.
+        Call LoadVendorsComboBox()
         Select Case giWelcomeFlag
             Case modEnumerations.ReportsEnum.Fabrics
                 frmFabrics.MdiParent = frmMain

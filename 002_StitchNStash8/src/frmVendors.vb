@@ -333,8 +333,13 @@ Public Class frmVendors
             Case Else
                 'do nothing	
         End Select
-        ' The screen below gets its own stash type, welcome flag and report folder back, so its
-        ' summary and report files are of its own kind, in its own folder.
+        Call GiveBackToCaller()
+    End Sub
+    ''' <summary>
+    ''' The screen below gets its own stash type, welcome flag and report folder back, so its
+    ''' summary and report files are of its own kind, in its own folder.
+    ''' </summary>
+    Private Sub GiveBackToCaller()
         gsStashType = sCallerStashType
         giWelcomeFlag = iCallerWelcomeFlag
         GetReportsFilePath(sImagePath)
@@ -367,6 +372,8 @@ Public Class frmVendors
             frmMain.Cursor = Cursors.WaitCursor
             frmReport.MdiParent = frmMain
             frmReport.Show()
+            ' The report is built; opened over a stash screen, the report's Done returns to it.
+            If iCallerWelcomeFlag <> 7 Then GiveBackToCaller()
 
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name

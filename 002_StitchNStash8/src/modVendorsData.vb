@@ -38,7 +38,7 @@ Module modVendorsData
 
 	''' <summary>
 	''' Fills the open stash screen's vendor combo with the active sources. Called by frmVendors
-	''' on Done too: the summary controls it borrowed are then pointed back at that screen.
+	''' and frmReport on Done too: the summary controls they borrowed are then pointed back at that screen.
 	''' </summary>
 	Friend Sub LoadVendorsComboBox()
 		If webPrint IsNot Nothing AndAlso webPrint.IsDisposed Then

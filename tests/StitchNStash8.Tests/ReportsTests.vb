@@ -178,7 +178,7 @@ Public Class ReportsTests
     Public Sub SourcesOverFabrics_SummaryAndSelectedRecordAreTheSources()
         InsertRecord("Sources", "Name", "Quilt_Barn", "Active", True)
         Dim f As frmFabrics = OpenScreen(MyProject.Forms.frmFabrics, 0)
-        SaveFabric(f, "Denim", True)
+        SaveFabric(f, "Blue Calico", True)
         FabricsTests.InModal(Of frmVendors)(Sub() f.btnVendors.PerformClick(),
             Sub(v)
                 v.lstVendors.SelectedIndex = v.lstVendors.Items.IndexOf("Quilt_Barn")
@@ -190,6 +190,14 @@ Public Class ReportsTests
         Assert.StartsWith("Vendor Summary", ReportText())
         Assert.Equal("Name: Quilt_Barn", TableRow(0, 0))
         Assert.True(File.Exists(gsSystemPath & "\Sources\Quilt_Barn.docx"))
+
+        ' The report's Done returns to Fabrics, whose summary is the fabric's own page again.
+        Report().btnDone.PerformClick()
+        Assert.Same(f, MyProject.Forms.frmMain.ActiveMdiChild)
+        Assert.Same(f.webPrint, webPrint)
+        File.Delete(gsSystemPath & "\Fabrics\Blue_Calico.html")
+        f.tabMain.SelectedTabPage = f.tabSummary
+        Assert.Contains("Fabric Record: Blue_Calico", File.ReadAllText(gsSystemPath & "\Fabrics\Blue_Calico.html"))
         Assert.Empty(Messages)
     End Sub
 
