@@ -124,8 +124,8 @@ Public Class frmBrowse
             'add the desktop folder
             desktopNode = TreeView.Nodes.Add("Desktop")
             desktopNode.Tag = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-            desktopNode.ImageIndex = 8 'set the image index for the image list in the vb.net form
-            desktopNode.SelectedImageIndex = 8
+            desktopNode.ImageIndex = 0 'set the image index for the image list in the vb.net form
+            desktopNode.SelectedImageIndex = 0
 
             'add the documents folder
             nodX = TreeView.Nodes.Add("Documents")
@@ -137,8 +137,8 @@ Public Class frmBrowse
             'add the computer folder
             computerNode = TreeView.Nodes.Add("Computer")
             computerNode.Tag = "Computer"
-            computerNode.ImageIndex = 9  'set the image index for the image list in the vb.net form
-            computerNode.SelectedImageIndex = 9
+            computerNode.ImageIndex = 1  'set the image index for the image list in the vb.net form
+            computerNode.SelectedImageIndex = 1
 
             ' add the drives to the computer folder of the treeview
             For lp = drives.GetLowerBound(0) To drives.GetUpperBound(0)
