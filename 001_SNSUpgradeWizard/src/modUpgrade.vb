@@ -1,15 +1,18 @@
 Module modUpgrade
 
     Private sMsg As String
+    Private mbCopyFailed As Boolean
     ''' <summary>
     ''' Runs the whole upgrade in order: copy the folders, convert the copied database, advance
     ''' the progress bar, report completion, then record the upgrade in the settings.
     ''' </summary>
     Friend Sub BeginUpgrade()
         Try
-            ' Copy errors are handled inside CopySNSFiles, so execution always continues to the
-            ' completion message.
+            ' Copy errors are handled inside CopySNSFiles; if any copy failed, the completion
+            ' message and upgrade flag are skipped.
+            mbCopyFailed = False
             Call CopySNSFiles()
+            If mbCopyFailed Then Exit Sub
             ' The copied v7 database gets the v8 columns before anything writes to them.
             Call FieldUpdate()
             frmUpgrade.ProgressBar1.PerformStep()
@@ -95,6 +98,7 @@ Module modUpgrade
 
 
         Catch ex As Exception
+            mbCopyFailed = True
             Call GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
         End Try
     End Sub

@@ -69,6 +69,16 @@ Public Class WizardTests
         Dim frm As frmUpgrade = MyProject.Forms.frmUpgrade
         frm.Show()
         frm.txtFolder.Text = sV7
+        ' A file standing where the Fabrics folder goes fails that copy: the upgrade is not
+        ' reported done nor recorded, so it can be run again.
+        Dim sBlocked As String = Path.Combine(gsSystemPath, "Fabrics")
+        File.WriteAllText(sBlocked, "")
+        frm.btnUpgrade.Enabled = True
+        frm.btnUpgrade.PerformClick()
+        Assert.False(udtGlobal.Upgraded)
+        Assert.DoesNotContain("The upgrade to Stitch-n-Stash v8 has been completed.", Messages)
+        File.Delete(sBlocked)
+        Messages.Clear()
         frm.btnUpgrade.Enabled = True
         frm.btnUpgrade.PerformClick()
         frm.Close()
