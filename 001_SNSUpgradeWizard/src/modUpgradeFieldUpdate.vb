@@ -256,7 +256,7 @@ Module modUpgradeFieldUpdate
                 udtGlobal.formMainSize.Height & ", formHelpWidth = " &
                 udtGlobal.formHelpSize.Width & ", formHelpHeight = " &
                 udtGlobal.formHelpSize.Height &
-                "WHERE ID = " & 0
+                " WHERE ID = " & 0
             cmd.CommandText = sUpdate
             cmd.ExecuteNonQuery()
 
