@@ -16,7 +16,8 @@ Public Class Photo
         ' This also changes the caller's source bitmap to 96 DPI.
         isourcePhoto.SetResolution(96, 96)
         g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        g.DrawImage(resizedPhoto, 0, 0, newSize.Width, newSize.Height)
+        g.DrawImage(isourcePhoto, 0, 0, newSize.Width, newSize.Height)
+        g.Dispose()
 
         Return resizedPhoto
 
@@ -35,7 +36,8 @@ Public Class Photo
         g = Graphics.FromImage(resizedPhoto)
         iSourcePhoto.SetResolution(96, 96)
         g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        g.DrawImage(resizedPhoto, 0, 0, newSize.Height, newSize.Width)
+        g.DrawImage(iSourcePhoto, 0, 0, newSize.Height, newSize.Width)
+        g.Dispose()
 
         Return resizedPhoto
 
