@@ -442,15 +442,6 @@ Partial Public Class frmEquipment
                 udtEquipment.Name = txtName.Text
             End If
 
-            '2-17-2022
-            'bug fix
-            Select Case iPicButton
-                Case 1
-                    btnPicZoom1.Enabled = True
-                Case 2
-                    btnPicZoom2.Enabled = True
-            End Select
-
             CD1.DefaultExt = ".png"
             ' All Files is offered, so the extension check after the dialog is what limits the
             ' choice to images.
@@ -466,6 +457,15 @@ Partial Public Class frmEquipment
                 'if not a valid image file then exit sub
                 If IsFileExtensionValid(sFileName) Then
                     OpenImage(sFileName, sFileExtension, iPicButton)
+
+                    '2-17-2022
+                    'bug fix
+                    Select Case iPicButton
+                        Case 1
+                            btnPicZoom1.Enabled = True
+                        Case 2
+                            btnPicZoom2.Enabled = True
+                    End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                     CustomBox(sMsg, 1)
