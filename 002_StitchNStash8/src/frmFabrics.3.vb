@@ -25,12 +25,6 @@ Partial Public Class frmFabrics
                 .Name = txtName.Text
             End With
 
-            Select Case iIndex
-                Case 1
-                    btnPicZoom1.Enabled = True
-                Case 2
-                    btnPicZoom2.Enabled = True
-            End Select
             CD1.DefaultExt = ".png"
             CD1.Filter = "All Files (*.*)|*.*|PNG (*.png)|*.png|JPG (*.jpg)|*.jpg|JPEG (*.JPEG)|*.JPEG|Bitmap (*.bmp)|*.bmp"
             CD1.AddExtension = True
@@ -44,6 +38,12 @@ Partial Public Class frmFabrics
                 ' pass this check are opened.
                 If IsFileExtensionValid(imageFilePath) Then
                     OpenImage(imageFilePath, sFileExtension, iIndex)
+                    Select Case iIndex
+                        Case 1
+                            btnPicZoom1.Enabled = True
+                        Case 2
+                            btnPicZoom2.Enabled = True
+                    End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                     CustomBox(sMsg, 1)

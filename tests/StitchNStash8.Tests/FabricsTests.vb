@@ -234,6 +234,12 @@ Public Class FabricsTests
         Assert.False(File.Exists(sFile))
         Assert.Equal("", udtFabric.Image1)
         Assert.False(f.btnPicZoom1.Enabled)
+
+        ' A file that is no picture is refused, and Zoom stays off.
+        Dim sNotes As String = Path.Combine(gsSystemPath, "notes.txt")
+        File.WriteAllText(sNotes, "notes")
+        PickPhoto(f.btnPicOpen1, sNotes)
+        Assert.False(f.btnPicZoom1.Enabled)
     End Sub
 
     <Fact>
