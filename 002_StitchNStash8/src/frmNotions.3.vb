@@ -24,13 +24,6 @@ Partial Public Class frmNotions
 
             ' The name is copied into udtNotion before OpenImage runs.
             udtNotion.Name = txtName.Text
-            'enable fullsize button
-            Select Case iImageNumber
-                Case 1
-                    btnPicZoom1.Enabled = True
-                Case 2
-                    btnPicZoom2.Enabled = True
-            End Select
 
             'Open file dialog
             With CD1
@@ -46,6 +39,13 @@ Partial Public Class frmNotions
                     sExtension = GetFileExtension(FileName)
                     If IsFileExtensionValid(FileName) Then
                         OpenImage(FileName, sExtension, iImageNumber)
+                        'enable fullsize button
+                        Select Case iImageNumber
+                            Case 1
+                                btnPicZoom1.Enabled = True
+                            Case 2
+                                btnPicZoom2.Enabled = True
+                        End Select
                     Else
                         sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                         CustomBox(sMsg, 1)
