@@ -81,18 +81,6 @@ Partial Public Class frmPatterns
         Try
             udtPattern.Name = CStr(txtName.Text)
 
-            'enable zoom button
-            Select Case iTag
-                Case 1
-                    btnPicZoom1.Enabled = True
-                Case 2
-                    btnPicZoom2.Enabled = True
-                Case 3
-                    btnPicZoom3.Enabled = True
-                Case 4
-                    btnPicZoom4.Enabled = True
-            End Select
-
             ' With AddExtension on, a name typed with no extension gets .png added, so "front"
             ' becomes "front.png".
             CD1.DefaultExt = ".png"
@@ -107,6 +95,18 @@ Partial Public Class frmPatterns
                 ' Only the extension is checked here; the file's contents are not.
                 If IsFileExtensionValid(sImagePath) Then
                     OpenImage(CStr(sImagePath), sImageExt, iTag)
+
+                    'enable zoom button
+                    Select Case iTag
+                        Case 1
+                            btnPicZoom1.Enabled = True
+                        Case 2
+                            btnPicZoom2.Enabled = True
+                        Case 3
+                            btnPicZoom3.Enabled = True
+                        Case 4
+                            btnPicZoom4.Enabled = True
+                    End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                     CustomBox(sMsg, 1)
