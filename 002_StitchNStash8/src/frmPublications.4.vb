@@ -93,12 +93,6 @@ Partial Public Class frmPublications
                 Exit Sub
             End If
             udtBook.Name = txtTitle1.Text
-            Select Case i
-                Case 1 : btnPicZoom1.Enabled = True
-                Case 2 : btnPicZoom2.Enabled = True
-                Case 3 : btnPicZoom3.Enabled = True
-                Case 4 : btnPicZoom4.Enabled = True
-            End Select
 
             'Get image file name
             CD1.DefaultExt = ".png"
@@ -117,6 +111,12 @@ Partial Public Class frmPublications
                     ' OpenImage receives the slot number, so the picture goes to the slot of the
                     ' button that was clicked.
                     OpenImage(sFileName, sExt, i)
+                    Select Case i
+                        Case 1 : btnPicZoom1.Enabled = True
+                        Case 2 : btnPicZoom2.Enabled = True
+                        Case 3 : btnPicZoom3.Enabled = True
+                        Case 4 : btnPicZoom4.Enabled = True
+                    End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                     CustomBox(sMsg, eMessageBoxButtons.OK)
