@@ -7,7 +7,7 @@ Module modActiveReportSummaries
 
         Try
 
-            Dim DocumentServer As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using DocumentServer As New DevExpress.XtraRichEdit.RichEditDocumentServer()
             ' doc is assigned before any section is added. Everything below is written into it in
             ' the order shown.
             doc = DocumentServer.Document
@@ -133,6 +133,7 @@ Module modActiveReportSummaries
                 DocumentServer.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
 
             End If
+            End Using
 
         Catch excError As Exception
             ' Any failure goes to GeneralError with this method's name. A failure before

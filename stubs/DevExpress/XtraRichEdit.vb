@@ -41,6 +41,8 @@ Namespace DevExpress.XtraRichEdit
 
     ''' <summary>A document without a window: build, lay out, load and save.</summary>
     Public Class RichEditDocumentServer
+        Implements IDisposable
+
         Public Sub New()
             Document = New Document()
             DocumentLayout = New DocumentLayout(Document)
@@ -70,6 +72,10 @@ Namespace DevExpress.XtraRichEdit
             If Path.GetExtension(fileName).ToLowerInvariant() = ".rtf" Then Return DocumentFormat.Rtf
             Return DocumentFormat.OpenXml
         End Function
+
+        ''' <summary>The document is managed memory only, so there is nothing to release.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     ''' <summary>Shows its document as laid-out pages (read only).</summary>
