@@ -588,7 +588,7 @@ Module modBlankHTML
         sBodyText = sBodyText & "<div class=""textLabel300"">ISBN:</div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "<td>" & vbCrLf
-        sBodyText = sBodyText & "<div class=""textData400"">" & udtBook.ISBN & "</div>" & vbCrLf
+        sBodyText = sBodyText & "<div class=""textData400""></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
         '-----------------------------------------------------------------------------
