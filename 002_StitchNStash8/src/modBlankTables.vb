@@ -27,9 +27,8 @@ Module modBlankTables
     Private sLabel As String
     ''' <summary>
     ''' Value text for the row being written. It is shared by every method and keeps its last value
-    ''' between calls. The Active rows set it to GetYesNo(udtFabric.Active), and only the Notion and
-    ''' Book sheets reset it to "" before writing fields. Any other sheet passes whatever sData
-    ''' already holds to each of its fields.
+    ''' between calls. The Active rows set it to GetYesNo(udtFabric.Active), and every sheet resets
+    ''' it to "" before writing its fields.
     ''' </summary>
     Private sData As String
 
@@ -59,15 +58,14 @@ Module modBlankTables
 
             Dim newRow As TableRow
 
+            ' Clears any value left in the shared sData, so the fields print empty.
+            sData = ""
+
             ' *** Fabric Info ***
             InsertHeader("SectionTitle", 1, 0, "", "Fabric Details")
 
-            ' Here a row is inserted before the first field, so row 0 is never passed to
-            ' AddTableCells. Construction lands in row 1 and the last field in row 23. The styling
-            ' loop still starts at row 0.
-            newRow = table.Rows.InsertAfter(lRowIdx)
-            lRowIdx += 1
-
+            ' The first field fills row 0, which the table already has. Construction lands in
+            ' row 0 and the last field in row 22.
             sLabel = "Construction:"
             AddTableCells(table, lRowIdx, "StepLabel", "TableBodyStyle", sLabel, sData)
 
@@ -225,11 +223,11 @@ Module modBlankTables
             ' All rows already exist at this point.
             table.BeginUpdate()
 
-            ' lRowIdx now indexes the last filled row. Here that is 23, so the table has rows 0 to
-            ' 23.
+            ' lRowIdx now indexes the last filled row. Here that is 22, so the table has rows 0 to
+            ' 22.
             lNumRows = lRowIdx
 
-            ' Both bounds are inclusive. For this sheet that is 24 rows times 2 columns, or 48
+            ' Both bounds are inclusive. For this sheet that is 23 rows times 2 columns, or 46
             ' cells.
             For lRowIdx = 0 To lNumRows
                 For lColIdx = 0 To lNumCols
@@ -328,8 +326,6 @@ Module modBlankTables
 
             sLabel = "Care:"
             AddTableCells(table, lRowIdx, "StepLabel", "TableBodyStyle", sLabel, sData)
-
-            newRow = table.Rows.InsertAfter(lRowIdx)
 
             ' *** Characteristics ***
             InsertHeader("SectionTitle", 1, 0, "", "Notion Characteristics")
@@ -610,8 +606,9 @@ Module modBlankTables
 
             Dim newRow As TableRow
 
-            ' sData is not cleared in this method. Every field receives the value the shared
-            ' variable already holds.
+            ' Clears any value left in the shared sData, so the fields print empty.
+            sData = ""
+
             InsertCoverTitle("Embroidery Record", "")
 
             InsertHeader("SectionTitle", 1, 0, "", "Embroidery Details")
@@ -765,8 +762,9 @@ Module modBlankTables
 
             Dim newRow As TableRow
 
-            ' sData is not cleared in this method. Fields before the Active row receive whatever
-            ' the shared variable holds.
+            ' Clears any value left in the shared sData, so the fields print empty.
+            sData = ""
+
             InsertCoverTitle("Equipment Record", "")
 
             InsertHeader("SectionTitle", 1, 0, "", "Equipment Details")
@@ -950,8 +948,9 @@ Module modBlankTables
 
             Dim newRow As TableRow
 
-            ' sData is not cleared in this method. Fields before the Active row receive whatever
-            ' the shared variable holds.
+            ' Clears any value left in the shared sData, so the fields print empty.
+            sData = ""
+
             InsertCoverTitle("Pattern Record", "")
 
             InsertHeader("SectionTitle", 1, 0, "", "Pattern Details")
@@ -1169,8 +1168,9 @@ Module modBlankTables
 
             Dim newRow As TableRow
 
-            ' sData is not cleared in this method. Fields before the Active row receive whatever
-            ' the shared variable holds.
+            ' Clears any value left in the shared sData, so the fields print empty.
+            sData = ""
+
             InsertCoverTitle("Project Record", "")
 
             InsertHeader("SectionTitle", 1, 0, "", "Project Details")
