@@ -176,6 +176,7 @@ Module modHTML
             sBodyText &= "<div><img src=""" & sImageFilePath & """" & "alt=""" & """ " &
             "width=""" & CInt(Bitmap.Width / dResizeFactor) & """" & " " &
             "height=""" & CInt(Bitmap.Height / dResizeFactor) & """" & " /></div>" & vbCrLf
+            Bitmap.Dispose()
             sBodyText &= "</td>" & vbCrLf
             sBodyText &= "</tr>" & vbCrLf
         End If
@@ -211,6 +212,7 @@ Module modHTML
             sBodyText &= "<div>" & "<img src=""" & sImageName & """" & "class=""center""alt=""" & """ " &
                 "width=""" & CInt(Bitmap.Width / dResizeFactor) & """" & " " &
                 "height=""" & CInt(Bitmap.Height / dResizeFactor) & """" & " />" & "</div>" & vbCrLf
+            Bitmap.Dispose()
             sBodyText &= "</td>" & vbCrLf
             sBodyText &= "</tr>" & vbCrLf
 
