@@ -45,8 +45,6 @@ Module modHelpHTML
         sBodyText &= "<div class=""textHelpBody"">" & sText & "</div>" & vbCrLf
         sBodyText &= "</td>" & vbCrLf
         sBodyText &= "</tr>" & vbCrLf
-        '   and start new cell
-        sBodyText &= "<td>" & vbCrLf
 
     End Sub
     Friend Sub InsertHelpNoteHTML(sNote As String, ByRef sBodyText As String)
