@@ -65,7 +65,7 @@ Module modPrintDocs
 		'This creates a temporary RichEditDocument to get the # pages
 		'Then strip the last page from pagination if it is empty
 		'-----------------------------------------------------------
-		Dim wdDoc As DevExpress.XtraRichEdit.RichEditDocumentServer
+		Dim wdDoc As DevExpress.XtraRichEdit.RichEditDocumentServer = Nothing
 		Dim nPage As Integer
 		Try
 			' A separate document server counts and trims the pages, and the control receives the
@@ -105,6 +105,8 @@ Module modPrintDocs
 		Catch ex As Exception
 			Dim sProcName As String = System.Reflection.MethodInfo.GetCurrentMethod().Name
 			GeneralError(sProcName, ex)
+		Finally
+			If wdDoc IsNot Nothing Then wdDoc.Dispose()
 		End Try
 	End Sub
 
@@ -122,7 +124,7 @@ Module modPrintDocs
 			If bWatermark = True Then
 				' A missing logo file is skipped without error.
 				If File.Exists(sLogoFile) Then
-					Dim Logo As DevExpress.XtraRichEdit.API.Native.Shape = footer.Shapes.InsertPicture(footer.CreatePosition(footer.Range.End.ToInt), Image.FromFile(sLogoFile))
+					Dim Logo As DevExpress.XtraRichEdit.API.Native.Shape = footer.Shapes.InsertPicture(footer.CreatePosition(footer.Range.End.ToInt), DevExpress.XtraRichEdit.API.Native.DocumentImageSource.FromFile(sLogoFile))
 					Logo.Offset = New PointF(CLng(ExportSection.Page.Width - 1.5), CLng(ExportSection.Page.Height - 0.5))
 				End If
 			End If

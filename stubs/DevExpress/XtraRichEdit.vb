@@ -1156,10 +1156,6 @@ Namespace DevExpress.XtraRichEdit.API.Native
         Public Shared Function FromFile(fileName As String) As DocumentImageSource
             Return New DocumentImageSource With {.Data = ImageData.FromFile(fileName)}
         End Function
-
-        Friend Shared Function FromImage(image As Image) As DocumentImageSource
-            Return New DocumentImageSource With {.Data = ImageData.FromImage(image)}
-        End Function
     End Class
 
     Public Class DocumentImageCollection
@@ -1214,8 +1210,8 @@ Namespace DevExpress.XtraRichEdit.API.Native
             _owner = owner
         End Sub
 
-        Public Function InsertPicture(pos As DocumentPosition, image As Image) As Shape
-            _owner.Images.Insert(pos, DocumentImageSource.FromImage(image))
+        Public Function InsertPicture(pos As DocumentPosition, source As DocumentImageSource) As Shape
+            _owner.Images.Insert(pos, source)
             Return New Shape()
         End Function
     End Class
