@@ -199,8 +199,8 @@ Module modReportImages
         End If
 
         'PAIR 2
-        If udtGuideText.IncludeSectionDividers Then
-            ' Added whenever dividers are on, even when Image3 and Image4 are both empty.
+        If udtGuideText.IncludeSectionDividers And udtPattern.Image3 <> "" And udtPattern.Image4 <> "" Then
+            ' Added only when dividers are on and both Image3 and Image4 are set.
             InsertSectionDivider(2, iIndent)
         End If
         If (udtPattern.Image3 <> "" And udtPattern.Image4 <> "") Then
@@ -265,8 +265,8 @@ Module modReportImages
         End If
 
         'PAIR 2
-        If udtGuideText.IncludeSectionDividers Then
-            ' Added whenever dividers are on, even when Image3 and Image4 are both empty.
+        If udtGuideText.IncludeSectionDividers And udtProject.Image3 <> "" And udtProject.Image4 <> "" Then
+            ' Added only when dividers are on and both Image3 and Image4 are set.
             InsertSectionDivider(2, iIndent)
         End If
         If (udtProject.Image3 <> "" And udtProject.Image4 <> "") Then
