@@ -287,10 +287,6 @@ Partial Public Class frmEmbroidery
         Try
             udtEmbroidery.Name = txtName.Text
 
-            Select Case iIndex
-                Case 1 : btnPicZoom1.Enabled = True
-                Case 2 : btnPicZoom2.Enabled = True
-            End Select
             CD1.DefaultExt = ".png"
             CD1.Filter = "All Files (*.*)|*.*|PNG (*.png)|*.png|JPG (*.jpg)|*.jpg|JPEG (*.JPEG)|*.JPEG|Bitmap (*.bmp)|*.bmp"
             CD1.AddExtension = True
@@ -300,6 +296,10 @@ Partial Public Class frmEmbroidery
                 sFileExtension = GetFileExtension(imageFilePath)
                 If IsFileExtensionValid(imageFilePath) Then
                     OpenImage(imageFilePath, sFileExtension, iIndex)
+                    Select Case iIndex
+                        Case 1 : btnPicZoom1.Enabled = True
+                        Case 2 : btnPicZoom2.Enabled = True
+                    End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
                     CustomBox(sMsg, 1)

@@ -566,26 +566,6 @@ Partial Public Class frmProjects
                 ' why a name is required before a photo can be chosen.
                 udtProject.Name = txtName.Text
 
-                Select Case iTag
-
-                    Case 1
-
-                        btnPicZoom1.Enabled = True
-
-                    Case 2
-
-                        btnPicZoom2.Enabled = True
-
-                    Case 3
-
-                        btnPicZoom3.Enabled = True
-
-                    Case 4
-
-                        btnPicZoom4.Enabled = True
-
-                End Select
-
                 CD1.DefaultExt = ".png"
                 ' All Files is the first filter, so the dialog accepts any file;
                 ' IsFileExtensionValid does the actual check.
@@ -599,6 +579,26 @@ Partial Public Class frmProjects
 
                     If IsFileExtensionValid(sFilePath) Then
                         OpenImage(sFilePath, sExt, iTag)
+
+                        Select Case iTag
+
+                            Case 1
+
+                                btnPicZoom1.Enabled = True
+
+                            Case 2
+
+                                btnPicZoom2.Enabled = True
+
+                            Case 3
+
+                                btnPicZoom3.Enabled = True
+
+                            Case 4
+
+                                btnPicZoom4.Enabled = True
+
+                        End Select
 
                     Else
                         sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
