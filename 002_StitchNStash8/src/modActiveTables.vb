@@ -40,7 +40,7 @@ Module modActiveTables
         Dim daData As SqlCeDataAdapter
 
         ' The Try covers server creation, the query, every insert and the save. Any exception is
-        ' logged and nothing is saved, and Finally still disposes the table.
+        ' logged and nothing is saved, and Finally still disposes the table and the server.
         Try
             ' Create the new document server.
             richEditDocumentServer = New RichEditDocumentServer()
@@ -168,8 +168,8 @@ Module modActiveTables
             Dim strProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralError(strProcName, ex)
         Finally
-            ' Only the table is disposed here.
             dtbData.Dispose()
+            If richEditDocumentServer IsNot Nothing Then richEditDocumentServer.Dispose()
         End Try
     End Sub
 
@@ -281,6 +281,7 @@ Module modActiveTables
                 GeneralError(strProcName, ex)
             Finally
                 dtbData.Dispose()
+                richEditDocumentServer.Dispose()
             End Try
         End With
     End Sub
@@ -300,7 +301,8 @@ Module modActiveTables
         Dim iCount As Integer
 
         ' This Catch takes only SqlException. Any other exception, such as an error from the
-        ' document calls, reaches the caller. Finally still disposes the table in that case.
+        ' document calls, reaches the caller. Finally still disposes the table and the server in
+        ' that case.
         Try
             ' Create the new document server.
             richEditDocumentServer = New RichEditDocumentServer()
@@ -432,6 +434,7 @@ Module modActiveTables
             GeneralError(strProcName, ex)
         Finally
             dtbData.Dispose()
+            If richEditDocumentServer IsNot Nothing Then richEditDocumentServer.Dispose()
         End Try
     End Sub
 
@@ -576,6 +579,7 @@ Module modActiveTables
             GeneralError(strProcName, ex)
         Finally
             dtbData.Dispose()
+            If richEditDocumentServer IsNot Nothing Then richEditDocumentServer.Dispose()
         End Try
     End Sub
 
@@ -709,6 +713,7 @@ Module modActiveTables
             GeneralError(strProcName, ex)
         Finally
             dtbData.Dispose()
+            If richEditDocumentServer IsNot Nothing Then richEditDocumentServer.Dispose()
         End Try
     End Sub
 
@@ -797,6 +802,7 @@ Module modActiveTables
             GeneralError(strProcName, ex)
         Finally
             dtbData.Dispose()
+            If richEditDocumentServer IsNot Nothing Then richEditDocumentServer.Dispose()
         End Try
     End Sub
 
@@ -900,6 +906,7 @@ Module modActiveTables
             GeneralError(strProcName, ex)
         Finally
             dtbData.Dispose()
+            If richEditDocumentServer IsNot Nothing Then richEditDocumentServer.Dispose()
         End Try
     End Sub
 
@@ -961,6 +968,7 @@ Module modActiveTables
             GeneralError(strProcName, ex)
         Finally
             dtbData.Dispose()
+            If richEditDocumentServer IsNot Nothing Then richEditDocumentServer.Dispose()
         End Try
     End Sub
 

@@ -23,7 +23,7 @@ Module modReportSummaries
         Try
             ' Each call makes a new document server. Nothing carries over from an earlier summary
             ' except through the shared records.
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             ' The insert helpers take no document argument and write into doc. So doc must point
             ' at this server's document before any style or text is added.
@@ -132,14 +132,14 @@ Module modReportSummaries
             End If
             AppendLineFeedText(1)
 
-            ' An empty file name skips the save, and the finished document is still reached
-            ' through doc. The save is the last step, so an exception raised earlier means no file
-            ' is written.
+            ' An empty file name skips the save. The save is the last step, so an exception raised
+            ' earlier means no file is written.
             If sFileName <> "" Then
                 ' Save the document
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             ' Errors are reported with this method's name and not rethrown. The caller gets no
             ' sign that the document is incomplete or unsaved.
@@ -152,7 +152,7 @@ Module modReportSummaries
         ' Builds the equipment summary in the same way as the embroidery one. Equipment has Source
         ' Details and Purchase Details blocks but no colour palette.
         Try
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             doc = richEdit1.Document
             doc.Unit = DevExpress.Office.DocumentUnit.Inch
@@ -241,6 +241,7 @@ Module modReportSummaries
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         End Try
@@ -252,7 +253,7 @@ Module modReportSummaries
         ' and a palette whenever a colour name is set.
         Dim iColorCount As Integer
         Try
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             doc = richEdit1.Document
             doc.Unit = DevExpress.Office.DocumentUnit.Inch
@@ -373,6 +374,7 @@ Module modReportSummaries
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         End Try
@@ -384,7 +386,7 @@ Module modReportSummaries
         ' needs the Colors switch on.
         Dim iColorCount As Integer
         Try
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             doc = richEdit1.Document
             doc.Unit = DevExpress.Office.DocumentUnit.Inch
@@ -504,6 +506,7 @@ Module modReportSummaries
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         End Try
@@ -514,7 +517,7 @@ Module modReportSummaries
         ' Builds the pattern summary. Source Details comes before the fabric and notion blocks.
         ' There is no Purchase Details and no colour palette.
         Try
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             doc = richEdit1.Document
             doc.Unit = DevExpress.Office.DocumentUnit.Inch
@@ -617,6 +620,7 @@ Module modReportSummaries
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         End Try
@@ -627,7 +631,7 @@ Module modReportSummaries
         ' Builds the project summary: three optional text blocks, then up to four images. There is
         ' no source, purchase or palette block.
         Try
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             doc = richEdit1.Document
             doc.Unit = DevExpress.Office.DocumentUnit.Inch
@@ -684,6 +688,7 @@ Module modReportSummaries
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         End Try
@@ -693,7 +698,7 @@ Module modReportSummaries
     Friend Sub PublicationsRecordsWord(sFileName As String)
         ' Builds the publication summary, with Source Details placed before the Description.
         Try
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             doc = richEdit1.Document
             doc.Unit = DevExpress.Office.DocumentUnit.Inch
@@ -745,6 +750,7 @@ Module modReportSummaries
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         End Try
@@ -755,7 +761,7 @@ Module modReportSummaries
         ' The vendor summary has no cover title and no optional blocks. Its whole content comes
         ' from SourcesSummaryTable.
         Try
-            Dim richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
+            Using richEdit1 As New DevExpress.XtraRichEdit.RichEditDocumentServer()
 
             doc = richEdit1.Document
             doc.Unit = DevExpress.Office.DocumentUnit.Inch
@@ -773,6 +779,7 @@ Module modReportSummaries
                 richEdit1.SaveDocument(sFileName, DevExpress.XtraRichEdit.DocumentFormat.OpenXml)
             End If
 
+            End Using
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         End Try
