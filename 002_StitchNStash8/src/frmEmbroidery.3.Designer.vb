@@ -1,4 +1,0 @@
-Partial Class frmEmbroidery
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
