@@ -21,7 +21,7 @@ Module modUpgrade
             sMsg = "The upgrade to Stitch-n-Stash v8 has been completed."
             ' ShowDialog blocks, so the bar is hidden and the upgrade flag saved only after the
             ' user closes the message.
-            Call CustomBox(sMsg, 1)
+            Call CustomBox(sMsg, MsgBoxOk)
 
             frmUpgrade.ProgressBar1.Visible = False
 

@@ -19,7 +19,7 @@ Module modUpgradeErrorCodes
         Dim sMessage As String
         sMessage = vbCrLf & "Please record this error and contact technical support."
 
-        CustomBox(myMessage & sMessage, 1)
+        CustomBox(myMessage & sMessage, MsgBoxOk)
 
         ' The divider is added after the dialog is shown, so only the log gets it; it separates
         ' entries in error.txt.

@@ -14,14 +14,14 @@ Module modUtilities
 			' An empty selection prompts the user and leaves bFileExists unchanged.
 			If sPathFrom = "" Then
 				sMsg = "Please select the location of the previous version of the PatternMaster files."
-				Call CustomBox(sMsg, 1)
+				Call CustomBox(sMsg, MsgBoxOk)
 				Exit Sub
 			Else
 				iSlashCt = InstrCount(sPathFrom, "7")
 
 				If iSlashCt = 0 Then
 					sMsg = "A valid import file could not be found.  Please select another location or contact us for assistance."
-					Call CustomBox(sMsg, 1)
+					Call CustomBox(sMsg, MsgBoxOk)
 					Exit Sub
 				Else
 					bFileExists = True

@@ -61,7 +61,7 @@ Public Class frmColors
                 ' resets NumColors to 0.
                 If CInt(txtNumColors.Text) < 1 Or CInt(txtNumColors.Text) > 10 Then
                     sMsg = "Please enter a number between 1 and 10."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     txtNumColors.Text = String.Empty
                     udtColor.NumColors = 0
                     Exit Sub
@@ -89,7 +89,7 @@ Public Class frmColors
         Dim Index As Integer
 
         sMsg = "This command cannot be undone.  Clear colors?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
 
         ' With style 2, CustomBox returns 2 for the answer that goes ahead.
         If iResponse = 2 Then
@@ -120,7 +120,7 @@ Public Class frmColors
         ' udtColor.Name is set when a list entry is selected, so Open needs a selection first.
         If udtColor.Name = String.Empty Then
             sMsg = "Please select the color palette to open."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         Else
             'Clear fields
@@ -162,11 +162,11 @@ Public Class frmColors
 
         If txtName.Text = String.Empty Then
             sMsg = "Please enter a name for the color palette."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         ElseIf txtNumColors.Text = String.Empty Then
             sMsg = "Please enter the number of colors for the palette."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         Else
             'Check for colors entered
@@ -175,7 +175,7 @@ Public Class frmColors
                 ' rejected.
                 If cboColor(Index).Color = Transparent Then
                     sMsg = "Please select the colors for the palette."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Exit Sub
                 End If
             Next Index
@@ -185,7 +185,7 @@ Public Class frmColors
                 ' If a later slot fails, the codes already copied stay in udtColor.
                 If txtColorCodes(Index).Text = String.Empty Then
                     sMsg = "Please enter the color code for each color."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Exit Sub
                 Else
                     udtColor.ColorCode(Index) = txtColorCodes(Index).Text
@@ -196,7 +196,7 @@ Public Class frmColors
             For Index = 0 To udtColor.NumColors - 1
                 If txtColorNames(Index).Text = String.Empty Then
                     sMsg = "Please enter the color name for each color."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Exit Sub
                 Else
                     udtColor.ColorName(Index) = txtColorNames(Index).Text
@@ -222,7 +222,7 @@ Public Class frmColors
         ' Does nothing, with no message, when no palette is selected or open.
         If udtColor.Name <> String.Empty Then
             sMsg = "This command cannot be undone. Delete color palette " & udtColor.Name & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse = 2 Then
                 DeleteColorPalette()
             End If

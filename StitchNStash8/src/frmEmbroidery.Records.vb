@@ -12,7 +12,7 @@ Partial Public Class frmEmbroidery
 
             If udtEmbroidery.Name = String.Empty Then
                 sMsg = "Please select an embroidery record to load."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
                 ' Cleared before it is loaded, because ClearEmbroideryRecord blanks Image1, Image2
@@ -85,7 +85,7 @@ Partial Public Class frmEmbroidery
                 ' As in the sibling screens, three stored records refuse any further save.
                 If GetEmbroideryRecordCount() = 3 Then
                     sMsg = "This program is running in evaluation mode.  You may not save more than three embroidery records."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Exit Sub
                 End If
             End If
@@ -107,7 +107,7 @@ Partial Public Class frmEmbroidery
 
             If txtName.Text = String.Empty Then
                 sMsg = "Please enter embroidery name."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 txtName.Focus()
                 Exit Sub
             Else
@@ -116,7 +116,7 @@ Partial Public Class frmEmbroidery
 
             If cboCategory.Text = String.Empty Then
                 sMsg = "Please enter a category."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboCategory.Focus()
                 Exit Sub
             Else
@@ -125,7 +125,7 @@ Partial Public Class frmEmbroidery
 
             If cboCompany.Text = String.Empty Then
                 sMsg = "Please enter a company."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboCompany.Focus()
                 Exit Sub
             Else
@@ -166,7 +166,7 @@ Partial Public Class frmEmbroidery
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.ItemClick
         Try
             sMsg = "This command CANNOT be undone.  Delete embroidery record " & udtEmbroidery.Name & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse = 2 Then
                 ' A tree click sets only the name, so the image names are read from the selected
                 ' record's row, and copied before ClearEmbroideryRecord empties them.
@@ -251,7 +251,7 @@ Partial Public Class frmEmbroidery
     Private Sub btnClearColors_Click(sender As Object, e As EventArgs) Handles btnClearColors.Click
         Try
             sMsg = "This command cannot be undone.  Clear colors?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse <> 2 Then Exit Sub
 
             txtColors.Text = String.Empty
@@ -280,7 +280,7 @@ Partial Public Class frmEmbroidery
         iIndex = CInt(DirectCast(sender, SimpleButton).Tag)
         If txtName.Text = String.Empty Then
             sMsg = "Please enter an embroidery name."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         End If
 
@@ -302,7 +302,7 @@ Partial Public Class frmEmbroidery
                     End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                 End If
             End If
         Catch ex As Exception
@@ -350,7 +350,7 @@ Partial Public Class frmEmbroidery
         Try
             If cboCategory.Text = String.Empty Then
                 sMsg = "Please enter a category."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             ' The cleaned text is written back, so the user sees the value that is stored.
@@ -366,11 +366,11 @@ Partial Public Class frmEmbroidery
         Try
             If cboCategory.Text = String.Empty Then
                 sMsg = "Please select a category."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             sMsg = "This command CANNOT be undone.  Delete category " & udtEmbroidery.Category & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse = 2 Then DeleteEmbroideryCategoryRecord()
         Catch ex As Exception
             GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
@@ -381,7 +381,7 @@ Partial Public Class frmEmbroidery
         Try
             If cboCompany.Text = String.Empty Then
                 sMsg = "Please enter a company."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             udtEmbroidery.Company = ReplaceInvalidSearchChars(cboCompany.Text)
@@ -396,11 +396,11 @@ Partial Public Class frmEmbroidery
         Try
             If cboCompany.Text = String.Empty Then
                 sMsg = "Please select a company."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             sMsg = "This command CANNOT be undone.  Delete company " & udtEmbroidery.Company & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse = 2 Then DeleteEmbroideryCompanyRecord()
         Catch ex As Exception
             GeneralError(Reflection.MethodBase.GetCurrentMethod().Name, ex)
@@ -411,7 +411,7 @@ Partial Public Class frmEmbroidery
         Try
             If cboColorFamily.Text = String.Empty Then
                 sMsg = "Please enter a color family."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             udtEmbroidery.ColorFamily = ReplaceInvalidSearchChars(cboColorFamily.Text)

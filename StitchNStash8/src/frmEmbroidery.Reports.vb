@@ -11,12 +11,12 @@ Partial Public Class frmEmbroidery
         Try
             If cboColorFamily.Text = String.Empty Then
                 sMsg = "Please select a color family."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
 
             sMsg = "This command CANNOT be undone.  Delete color family " & udtEmbroidery.ColorFamily & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             ' Only a response of 2 deletes. Any other answer leaves the family untouched.
             If iResponse = 2 Then
                 DeleteEmbroideryColorFamilyRecord()
@@ -45,7 +45,7 @@ Partial Public Class frmEmbroidery
                     ' straight to the report.
                     If bRecordSaved = False Then
                         sMsg = "Please load or save a record and then choose Report."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                         Exit Sub
                     Else
 

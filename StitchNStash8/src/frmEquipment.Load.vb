@@ -63,7 +63,7 @@ Partial Public Class frmEquipment
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.ItemClick
         Try
             sMsg = "This command CANNOT be undone.  Clear the screen?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             ' The screen is cleared only when CustomBox returns 2. Any other answer leaves the
             ' screen and bRecordSaved as they were.
             If iResponse <> 2 Then Exit Sub

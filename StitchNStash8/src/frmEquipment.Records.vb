@@ -16,7 +16,7 @@ Partial Public Class frmEquipment
                 ' existing record is refused.
                 If GetEquipmentRecordCount() = 3 Then
                     sMsg = "This program is running in evaluation mode.  You may not save more than three equipment records."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Return
                 End If
 
@@ -41,7 +41,7 @@ Partial Public Class frmEquipment
             'name
             If txtName.Text = String.Empty Then
                 sMsg = "Please enter equipment name."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 txtName.Focus()
                 Return
             Else
@@ -53,7 +53,7 @@ Partial Public Class frmEquipment
             'type
             If cboType.Text = String.Empty Then
                 sMsg = "Please enter equipment type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboType.Focus()
                 Return
             Else
@@ -158,7 +158,7 @@ Partial Public Class frmEquipment
 
         Try
             sMsg = "This command CANNOT be undone.  Delete Equipment record " & udtEquipment.Name & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
 
             ' Only a response of 2 deletes; any other answer leaves the record and its files
             ' alone.
@@ -383,7 +383,7 @@ Partial Public Class frmEquipment
             'type
             If cboType.Text = String.Empty Then
                 sMsg = "Please enter equipment type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Return
             End If
 
@@ -408,12 +408,12 @@ Partial Public Class frmEquipment
         'make sure that user has selected a type to delete
         If cboType.Text = String.Empty Then
             sMsg = "Please select equipment type."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Return
         End If
 
         sMsg = "This command CANNOT be undone.  Delete equipment type " & udtEquipment.Type & "?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
 
         If iResponse = 2 Then
             DeleteEquipmentTypeRecord()
@@ -434,7 +434,7 @@ Partial Public Class frmEquipment
 
             If txtName.Text = String.Empty Then
                 sMsg = "Please enter equipment name."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Return
             Else
                 ' A picture can only be added once the equipment has a name; the typed name is
@@ -468,7 +468,7 @@ Partial Public Class frmEquipment
                     End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Return
                 End If
 
@@ -561,7 +561,7 @@ Partial Public Class frmEquipment
                 Case 0
                     If Not bRecordSaved Then
                         sMsg = "Please load or save a record and then choose Report."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                         Return
                     End If
             End Select

@@ -16,7 +16,7 @@ Partial Public Class frmFabrics
         ' before the file dialog opens.
         If txtName.Text = String.Empty Then
             sMsg = "Please enter a fabric name."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         End If
 
@@ -46,7 +46,7 @@ Partial Public Class frmFabrics
                     End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                 End If
             End If
         Catch ex As Exception
@@ -101,7 +101,7 @@ Partial Public Class frmFabrics
         Try
             If cboConstruction.Text = String.Empty Then
                 sMsg = "Please enter construction type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             ' The cleaned text is written back to the combo, so the user sees the value that is
@@ -122,11 +122,11 @@ Partial Public Class frmFabrics
         Try
             If cboConstruction.Text = String.Empty Then
                 sMsg = "Please select construction type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             sMsg = "This command CANNOT be undone.  Delete construction type " & udtFabric.Construction & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             ' Only a response of 2 from the confirmation box deletes the record.
             If iResponse = 2 Then
                 DeleteConstructionTypeRecord()
@@ -153,7 +153,7 @@ Partial Public Class frmFabrics
         Try
             If cboColorFamily.Text = String.Empty Then
                 sMsg = "Please enter a color family."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             udtFabric.ColorFamily = ReplaceInvalidSearchChars(cboColorFamily.Text)
@@ -172,11 +172,11 @@ Partial Public Class frmFabrics
         Try
             If cboColorFamily.Text = String.Empty Then
                 sMsg = "Please select a color family."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
             sMsg = "This command CANNOT be undone.  Delete color family " & udtFabric.ColorFamily & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             ' Only a response of 2 from the confirmation box deletes the record.
             If iResponse = 2 Then
                 DeleteFabricColorFamilyRecord()
@@ -200,7 +200,7 @@ Partial Public Class frmFabrics
                 Case 0
                     If Not bRecordSaved Then
                         sMsg = "Please load or save a record and then choose Report."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                         Exit Sub
                     End If
             End Select

@@ -89,7 +89,7 @@ Partial Public Class frmFabrics
     Private Sub btnNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNew.ItemClick
         Try
             sMsg = "This command CANNOT be undone.  Clear the fabric record?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             Select Case iResponse
                 ' A response of 2 from CustomBox is the confirmation. Any other answer leaves the
                 ' record untouched.
@@ -316,7 +316,7 @@ Partial Public Class frmFabrics
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.ItemClick
         Try
             sMsg = "This command CANNOT be undone.  Delete fabric record " & udtFabric.Name & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             Select Case iResponse
                 Case Is = 2
                     ' A click in the tree selects a record without loading it, so the selected
@@ -417,7 +417,7 @@ Partial Public Class frmFabrics
         Try
 
             sMsg = "This command cannot be undone.  Clear colors?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse <> 2 Then
                 Exit Sub
             Else

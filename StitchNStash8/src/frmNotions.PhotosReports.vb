@@ -18,7 +18,7 @@ Partial Public Class frmNotions
         Try
             If txtName.Text = String.Empty Then
                 sMsg = "Please enter a notion name."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
 
@@ -48,7 +48,7 @@ Partial Public Class frmNotions
                         End Select
                     Else
                         sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                     End If
                 End If
             End With
@@ -121,7 +121,7 @@ Partial Public Class frmNotions
                     ' through.
                     If Not bRecordSaved Then
                         sMsg = "Please load or save a record and then choose Report."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                         Exit Sub
                     End If
             End Select

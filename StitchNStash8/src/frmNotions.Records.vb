@@ -120,7 +120,7 @@ Partial Public Class frmNotions
 
             sMsg = "This command CANNOT be undone.  Clear the screen?"
 
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
 
             ' CustomBox with style 2 returns 2 only when the user confirms. Any other answer
             ' leaves the screen as it is.
@@ -151,7 +151,7 @@ Partial Public Class frmNotions
             If udtNotion.Name = String.Empty Then
 
                 sMsg = "Please select a record to load."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
 
             End If
@@ -266,7 +266,7 @@ Partial Public Class frmNotions
                 If GetNotionsRecordCount() = 3 Then
 
                     sMsg = "This program is running in evaluation mode.  You may not save more than three notions records."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Exit Sub
 
                 End If
@@ -296,7 +296,7 @@ Partial Public Class frmNotions
             If txtName.Text = String.Empty Then
 
                 sMsg = "Please enter notion name."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 txtName.Focus()
                 Exit Sub
 
@@ -309,7 +309,7 @@ Partial Public Class frmNotions
             If cboConstruction.Text = String.Empty Then
 
                 sMsg = "Please enter construction type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboConstruction.Focus()
                 Exit Sub
 
@@ -320,7 +320,7 @@ Partial Public Class frmNotions
             If cboType.Text = String.Empty Then
 
                 sMsg = "Please enter notion type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboType.Focus()
                 Exit Sub
 
@@ -383,7 +383,7 @@ Partial Public Class frmNotions
 
         sMsg = "This command CANNOT be undone.  Delete notion record " + udtNotion.Name + "?"
 
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
         If iResponse <> 2 Then Exit Sub
 
         ' A tree click sets only the name, so the selected record's row is read first; the image
@@ -495,7 +495,7 @@ Partial Public Class frmNotions
         Try
 
             sMsg = "This command cannot be undone.  Clear colors?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse <> 2 Then Exit Sub
 
             txtColors.Text = String.Empty
@@ -668,7 +668,7 @@ Partial Public Class frmNotions
         If cboColorFamily.Text = String.Empty Then
 
             sMsg = "Please enter a color family."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
 
         End If
@@ -687,7 +687,7 @@ Partial Public Class frmNotions
         If cboColorFamily.Text = String.Empty Then
 
             sMsg = "Please select a color family."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
 
         End If
@@ -696,7 +696,7 @@ Partial Public Class frmNotions
         ' box text.
         sMsg = "This command CANNOT be undone.  Delete color family " + udtNotion.ColorFamily + "?"
 
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
         If iResponse <> 2 Then Exit Sub
 
         DeleteNotionsColorFamilyRecord()
@@ -736,7 +736,7 @@ Partial Public Class frmNotions
             If cboType.Text = String.Empty Then
 
                 sMsg = "Please enter a notion type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
 
             End If
@@ -763,14 +763,14 @@ Partial Public Class frmNotions
             If cboType.Text = String.Empty Then
 
                 sMsg = "Please select a notion type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
 
             End If
 
             sMsg = "This command CANNOT be undone.  Delete notion type " + udtNotion.Type + "?"
 
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse <> 2 Then Exit Sub
 
             DeleteNotionsTypeRecord()

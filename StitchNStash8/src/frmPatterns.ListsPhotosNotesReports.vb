@@ -74,7 +74,7 @@ Partial Public Class frmPatterns
         ' udtPattern.Name before the image is opened.
         If CStr(txtName.Text) = "" Then
             sMsg = "Please enter a pattern name."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         End If
 
@@ -109,7 +109,7 @@ Partial Public Class frmPatterns
                     End Select
                 Else
                     sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                 End If
             End If
 
@@ -183,7 +183,7 @@ Partial Public Class frmPatterns
     Private Sub btnAddCompany_Click(sender As Object, e As EventArgs) Handles btnAddCompany.Click
         If CStr(cboCompany.Text) = "" Then
             sMsg = "Please enter a company."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         End If
 
@@ -200,14 +200,14 @@ Partial Public Class frmPatterns
 
             If CStr(cboCompany.Text) = "" Then
                 sMsg = "Please select a company."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
                 'must be done from the form since current tab may not be the right one
                 sMsg = "This command CANNOT be undone.  Delete company " & udtPattern.Company & "?"
                 ' The prompt names udtPattern.Company, which the combo's change handler last set,
                 ' and not necessarily the text now typed in the box.
-                iResponse = CustomBox(sMsg, 2)
+                iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
                 ' Only a CustomBox result of 2 counts as a yes; any other answer leaves the
                 ' record.
                 If iResponse = 2 Then
@@ -225,7 +225,7 @@ Partial Public Class frmPatterns
 
             If CStr(cboCategory.Text) = "" Then
                 sMsg = "Please enter a category."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
                 udtPattern.Category = ReplaceInvalidSearchChars(CStr(cboCategory.Text))
@@ -243,12 +243,12 @@ Partial Public Class frmPatterns
 
             If CStr(cboCategory.Text) = "" Then
                 sMsg = "Please select a Category."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
                 'must be done from the form since current tab may not be the right one
                 sMsg = "This command CANNOT be undone.  Delete Category " & udtPattern.Category & "?"
-                iResponse = CustomBox(sMsg, 2)
+                iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
                 If iResponse = 2 Then
                     DeletePatternCategoryRecord()
                 End If
@@ -264,7 +264,7 @@ Partial Public Class frmPatterns
 
             If CStr(cboBodyType.Text) = "" Then
                 sMsg = "Please enter a body type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
                 udtPattern.BodyType = ReplaceInvalidSearchChars(CStr(cboBodyType.Text))
@@ -282,12 +282,12 @@ Partial Public Class frmPatterns
 
             If CStr(cboBodyType.Text) = "" Then
                 sMsg = "Please select a body type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
                 'must be done from the form since current tab may not be the right one
                 sMsg = "This command CANNOT be undone.  Delete body type " & udtPattern.BodyType & "?"
-                iResponse = CustomBox(sMsg, 2)
+                iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
                 If iResponse = 2 Then
                     DeletePatternBodyTypeRecord()
                 End If
@@ -330,7 +330,7 @@ Partial Public Class frmPatterns
                     'not needed if page is summary page
                     If bRecordSaved = False Then
                         sMsg = "Please load or save a record and then choose Report."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                         Exit Sub
                     End If
             End Select

@@ -197,7 +197,7 @@ Partial Public Class frmPatterns
                 Select Case GetPatternsRecordCount()
                     Case 3
                         sMsg = "This program is running in evaluation mode.  You may not save more than three pattern records."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                         Exit Sub
                 End Select
             End If
@@ -239,7 +239,7 @@ Partial Public Class frmPatterns
             'check for pattern company
             If cboCompany.Text = String.Empty Then
                 sMsg = "Please enter a company."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboCompany.Focus()
                 Exit Sub
             Else
@@ -249,7 +249,7 @@ Partial Public Class frmPatterns
             'check for pattern category
             If cboCategory.Text = String.Empty Then
                 sMsg = "Please enter a category."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboCategory.Focus()
                 Exit Sub
             Else
@@ -258,7 +258,7 @@ Partial Public Class frmPatterns
             'check for pattern body type
             If cboBodyType.Text = String.Empty Then
                 sMsg = "Please enter a body type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboBodyType.Focus()
                 Exit Sub
             Else
@@ -307,7 +307,7 @@ Partial Public Class frmPatterns
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.ItemClick
         Try
             sMsg = "This command CANNOT be undone.  Delete Pattern record " & udtPattern.Name & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse = 2 Then
                 ' The record is removed first and the files afterwards, while udtPattern still
                 ' holds the deleted record's name and image paths; ClearPatternRecord has to stay

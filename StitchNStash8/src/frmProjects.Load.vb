@@ -69,7 +69,7 @@ Partial Public Class frmProjects
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.ItemClick
         Try
             sMsg = "This command CANNOT be undone.  Clear the project record?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             Select Case iResponse
                 ' Only a response of 2 clears the record; any other response leaves the current
                 ' record unchanged.

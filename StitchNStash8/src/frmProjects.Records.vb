@@ -19,7 +19,7 @@ Partial Public Class frmProjects
             If udtProject.Name = String.Empty Then
 
                 sMsg = "Please select a project record to load."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
 
                 Exit Sub
 
@@ -137,7 +137,7 @@ Partial Public Class frmProjects
                 If GetProjectsRecordCount() = 3 Then
 
                     sMsg = "This program is running in evaluation mode.  You may not save more than three project records."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
 
                     Exit Sub
 
@@ -168,7 +168,7 @@ Partial Public Class frmProjects
             If txtName.Text = String.Empty Then
 
                 sMsg = "Please enter project name."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 txtName.Focus()
 
                 Exit Sub
@@ -184,7 +184,7 @@ Partial Public Class frmProjects
             If cboType.Text = String.Empty Then
 
                 sMsg = "Please enter project type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboType.Focus()
 
                 Exit Sub
@@ -252,7 +252,7 @@ Partial Public Class frmProjects
         Try
 
             sMsg = "This command CANNOT be undone.  Delete project record " & udtProject.Name & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
 
             ' A reply of 2 from CustomBox is taken as confirmation; any other reply leaves the
             ' record and its files alone.
@@ -504,7 +504,7 @@ Partial Public Class frmProjects
 
             If cboType.Text = String.Empty Then
                 sMsg = "Please enter project type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
 
             Else
@@ -528,12 +528,12 @@ Partial Public Class frmProjects
 
             If cboType.Text = String.Empty Then
                 sMsg = "Please select project type."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
 
             sMsg = "This command CANNOT be undone.  Delete project type " & udtProject.Type & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse = 2 Then
                 DeleteProjectTypeRecord()
             End If
@@ -554,7 +554,7 @@ Partial Public Class frmProjects
         If txtName.Text = String.Empty Then
 
             sMsg = "Please enter a project name."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
 
             Exit Sub
 
@@ -602,7 +602,7 @@ Partial Public Class frmProjects
 
                     Else
                         sMsg = "Selected file is not a valid image file.  Please select a jpg, bmp, gif, or png file."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                     End If
 
                 End If
@@ -717,7 +717,7 @@ Partial Public Class frmProjects
 
                     If bRecordSaved = False Then
                         sMsg = "Please load or save a record and then choose Report."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
 
                         Exit Sub
 

@@ -97,7 +97,7 @@ Partial Public Class frmPublications
         ' CustomBox returns 2 only for a confirming answer; any other response leaves the form
         ' untouched.
         sMsg = "This command CANNOT be undone.  Clear the publication record?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
         If iResponse <> 2 Then
             Exit Sub
         End If
@@ -117,7 +117,7 @@ Partial Public Class frmPublications
 
             If udtBook.Name = String.Empty Then
                 sMsg = "Please select a publication record to load."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             End If
 
@@ -198,7 +198,7 @@ Partial Public Class frmPublications
             If gbRetailMode = False Then
                 If GetBookRecordCount() = 3 Then
                     sMsg = "This program is running in evaluation mode.  You may not save more than three publication records."
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Exit Sub
                 End If
             End If
@@ -226,7 +226,7 @@ Partial Public Class frmPublications
             ' subject, format. The first empty one gets focus, and nothing is written.
             If txtTitle1.Text = String.Empty Then
                 sMsg = "Please enter a publication title."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 txtTitle1.Focus()
                 Exit Sub
             End If
@@ -239,7 +239,7 @@ Partial Public Class frmPublications
 
             If cboCategory.Text = String.Empty Then
                 sMsg = "Please enter a category."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboCategory.Focus()
                 Exit Sub
             Else
@@ -248,7 +248,7 @@ Partial Public Class frmPublications
 
             If cboPublisher.Text = String.Empty Then
                 sMsg = "Please enter a publisher."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboPublisher.Focus()
                 Exit Sub
             Else
@@ -257,7 +257,7 @@ Partial Public Class frmPublications
 
             If cboAuthor.Text = String.Empty Then
                 sMsg = "Please enter an author."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboAuthor.Focus()
                 Exit Sub
             Else
@@ -266,7 +266,7 @@ Partial Public Class frmPublications
 
             If cboSubject.Text = String.Empty Then
                 sMsg = "Please enter a subject."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboSubject.Focus()
                 Exit Sub
             Else
@@ -275,7 +275,7 @@ Partial Public Class frmPublications
 
             If cboFormat.Text = String.Empty Then
                 sMsg = "Please enter a format."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
                 cboFormat.Focus()
                 Exit Sub
             Else
@@ -354,7 +354,7 @@ Partial Public Class frmPublications
         Try
 
             sMsg = "This command CANNOT be undone.  Delete publication record " & udtBook.Name & "?"
-            iResponse = CustomBox(sMsg, 2)
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse <> 2 Then
                 Exit Sub
             End If

@@ -59,7 +59,7 @@ Public Class frmSettings
             UpdateSettings()
 
             sMsg = "Settings have been saved."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
 
         End If
 
@@ -133,7 +133,7 @@ Public Class frmSettings
 
             If gbInternetConnection = False Then
                 sMsg = "An internet connection was not found. If this computer can be connected to the internet, we recommend you do so before deactivating your program.  If not, you will need to telephone or fax your deactivation information Sample Vendor Co."
-                CustomBox(sMsg, 1)
+                CustomBox(sMsg, eMessageBoxButtons.OK)
             End If
         End If
 
@@ -175,7 +175,7 @@ Public Class frmSettings
 
         If gbInternetConnection = False Then
             sMsg = "An internet connection is required to access release notes.  Please connect to the internet and try again."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         Else
             System.Diagnostics.Process.Start(sLink)
@@ -187,7 +187,7 @@ Public Class frmSettings
 
         If udtGlobal.Upgraded Then
             sMsg = "Stitch-n-Stash v8 has already been upgraded."
-            CustomBox(sMsg, 1)
+            CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         End If
 
@@ -221,7 +221,7 @@ Public Class frmSettings
         Dim iResult As Integer
 
         sMsg = "This command will deactivate your program so that it can be moved to a new computer and CANNOT be undone. Do you wish to continue?"
-        iResult = CustomBox(sMsg, 2)
+        iResult = CustomBox(sMsg, eMessageBoxButtons.YesNo)
         ' CustomBox style 2 returns 2 for confirm. Any other answer leaves everything untouched.
         If iResult <> 2 Then
             Exit Sub
@@ -272,7 +272,7 @@ Public Class frmSettings
         sMsg = sMsg & "Attach this file or copy and paste the text in an email and send to support@samplevendor.example." & vbCrLf & vbCrLf
         sMsg = sMsg & "Once we receive your de-activation code, we will reset your license record." & vbCrLf & vbCrLf
         sMsg = sMsg & "Please note your Product Key.  You will need it for activation on the new computer." & vbCrLf & vbCrLf
-        CustomBox(sMsg, 1)
+        CustomBox(sMsg, eMessageBoxButtons.OK)
 
         ' The file is opened with its associated program. The End that follows skips FormClosing,
         ' so the welcome form is not shown again.

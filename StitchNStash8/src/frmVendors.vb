@@ -173,7 +173,7 @@ Public Class frmVendors
 
         Try
             sMsg = "This command cannot be undone. Clear Vendor information?"
-            iResponse = (CustomBox(sMsg, 2))
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             ' With style 2, only a response of 2 goes ahead; any other answer leaves the record as
             ' it is.
             If iResponse = 2 Then
@@ -210,14 +210,14 @@ Public Class frmVendors
                     sMsg = "This program is running in evaluation mode.  " & _
                           "You may not save more than three vendor records."
 
-                    CustomBox(sMsg, 1)
+                    CustomBox(sMsg, eMessageBoxButtons.OK)
                     Exit Sub
                 End If
             End If
             'Validate Vendor NAME
             If txtVendorName.Text = String.Empty Then
                 sMsg = "Please enter the vendor name."
-                CustomBox((sMsg), 1)
+                CustomBox((sMsg), eMessageBoxButtons.OK)
                 Exit Sub
             End If
 
@@ -289,7 +289,7 @@ Public Class frmVendors
 
         Try
             sMsg = "This command CANNOT be undone.  Delete vendor record " & udtVendor.Name & "?"
-            iResponse = (CustomBox(sMsg, 2))
+            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
             If iResponse = 2 Then
                 ' The name is kept for the report files, because ClearSourceRecord empties it.
                 Dim sName As String = udtVendor.Name
@@ -360,7 +360,7 @@ Public Class frmVendors
                     ' session.
                     If bRecordSaved = False Then
                         sMsg = "Please load or save a record and then choose Report."
-                        CustomBox(sMsg, 1)
+                        CustomBox(sMsg, eMessageBoxButtons.OK)
                         Exit Sub
                     End If
             End Select

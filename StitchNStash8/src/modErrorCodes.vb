@@ -28,7 +28,7 @@ Module modErrorCodes
         sMessage &= "Source: " & theError.Source & ControlChars.CrLf
 
         sMsg1 = ControlChars.CrLf & "Please record this error and contact technical support."
-        CustomBox(sMessage & sMsg1, 1)
+        CustomBox(sMessage & sMsg1, eMessageBoxButtons.OK)
 
         sMessage &= ControlChars.CrLf & "*****************************************"
 

@@ -386,7 +386,7 @@ Module modUtilities
       iResult = InstrCount(sPathText, sBadChar)
       If iResult > 0 Then
         Dim strMessage As String = "The folder name contains an apostrophe which is an illegal character.  Please remove all apostrophes in the folder name before proceeding."
-        Dim iReturn As Integer = CustomBox(strMessage, 1)
+        Dim iReturn As Integer = CustomBox(strMessage, eMessageBoxButtons.OK)
         CheckIllegalChars = True
         Exit Function
       End If
@@ -396,7 +396,7 @@ Module modUtilities
       iResult = InstrCount(sPathText, sBadChar)
       If iResult > 0 Then
         Dim strMessage As String = "The folder name contains ? character which is an illegal character.  Please remove the ? in the folder name before proceeding."
-        Dim iReturn As Integer = CustomBox(strMessage, 1)
+        Dim iReturn As Integer = CustomBox(strMessage, eMessageBoxButtons.OK)
         CheckIllegalChars = True
         Exit Function
       End If
@@ -406,7 +406,7 @@ Module modUtilities
       iResult = InstrCount(sPathText, sBadChar)
       If iResult > 0 Then
         Dim strMessage As String = "The folder name contains # character which is an illegal character.  Please remove the # in the folder name before proceeding."
-        Dim iReturn As Integer = CustomBox(strMessage, 1)
+        Dim iReturn As Integer = CustomBox(strMessage, eMessageBoxButtons.OK)
         CheckIllegalChars = True
         Exit Function
       End If
