@@ -8,7 +8,7 @@ Public Class Photo
         'This function resizes a bitmap to specified dimensions.
 
         Dim resizedPhoto As Bitmap
-        resizedPhoto = New Bitmap(CType(isourcePhoto, System.Drawing.Image), newSize.Width, newSize.Height)
+        resizedPhoto = New Bitmap(isourcePhoto, newSize.Width, newSize.Height)
 
         Dim g As System.Drawing.Graphics
 
@@ -29,7 +29,7 @@ Public Class Photo
         Dim resizedPhoto As Bitmap
         ' Width and height are swapped here: the result is newSize.Height wide and newSize.Width
         ' tall.
-        resizedPhoto = New Bitmap(CType(iSourcePhoto, System.Drawing.Image), newSize.Height, newSize.Width)
+        resizedPhoto = New Bitmap(iSourcePhoto, newSize.Height, newSize.Width)
 
         Dim g As Graphics
 

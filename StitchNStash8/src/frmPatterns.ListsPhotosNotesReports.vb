@@ -72,14 +72,14 @@ Partial Public Class frmPatterns
         iTag = CInt(DirectCast(sender, DevExpress.XtraEditors.SimpleButton).Tag)
         ' A pattern name is required before a photo is attached, and it is copied into
         ' udtPattern.Name before the image is opened.
-        If CStr(txtName.Text) = "" Then
+        If txtName.Text = "" Then
             sMsg = "Please enter a pattern name."
             CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         End If
 
         Try
-            udtPattern.Name = CStr(txtName.Text)
+            udtPattern.Name = txtName.Text
 
             ' With AddExtension on, a name typed with no extension gets .png added, so "front"
             ' becomes "front.png".
@@ -94,7 +94,7 @@ Partial Public Class frmPatterns
                 sImageExt = GetFileExtension(sImagePath)
                 ' Only the extension is checked here; the file's contents are not.
                 If IsFileExtensionValid(sImagePath) Then
-                    OpenImage(CStr(sImagePath), sImageExt, iTag)
+                    OpenImage(sImagePath, sImageExt, iTag)
 
                     'enable zoom button
                     Select Case iTag
@@ -181,14 +181,14 @@ Partial Public Class frmPatterns
     End Sub
 
     Private Sub btnAddCompany_Click(sender As Object, e As EventArgs) Handles btnAddCompany.Click
-        If CStr(cboCompany.Text) = "" Then
+        If cboCompany.Text = "" Then
             sMsg = "Please enter a company."
             CustomBox(sMsg, eMessageBoxButtons.OK)
             Exit Sub
         End If
 
         ' The cleaned text is written back to the combo so the entry shown matches the one stored.
-        udtPattern.Company = ReplaceInvalidSearchChars(CStr(cboCompany.Text))
+        udtPattern.Company = ReplaceInvalidSearchChars(cboCompany.Text)
         cboCompany.Text = udtPattern.Company
         ' A company is saved only when no matching record exists, so adding a name twice does not
         ' duplicate it.
@@ -198,7 +198,7 @@ Partial Public Class frmPatterns
     Private Sub btnDeleteCompany_Click(sender As Object, e As EventArgs) Handles btnDeleteCompany.Click
         Try
 
-            If CStr(cboCompany.Text) = "" Then
+            If cboCompany.Text = "" Then
                 sMsg = "Please select a company."
                 CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
@@ -223,12 +223,12 @@ Partial Public Class frmPatterns
     Private Sub btnAddCategory_Click(sender As Object, e As EventArgs) Handles btnAddCategory.Click
         Try
 
-            If CStr(cboCategory.Text) = "" Then
+            If cboCategory.Text = "" Then
                 sMsg = "Please enter a category."
                 CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
-                udtPattern.Category = ReplaceInvalidSearchChars(CStr(cboCategory.Text))
+                udtPattern.Category = ReplaceInvalidSearchChars(cboCategory.Text)
                 cboCategory.Text = udtPattern.Category
                 If CheckForPatternCategoryRecord() = False Then SavePatternCategoryRecord()
             End If
@@ -241,7 +241,7 @@ Partial Public Class frmPatterns
     Private Sub btnDeleteCategory_Click(sender As Object, e As EventArgs) Handles btnDeleteCategory.Click
         Try
 
-            If CStr(cboCategory.Text) = "" Then
+            If cboCategory.Text = "" Then
                 sMsg = "Please select a Category."
                 CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
@@ -262,12 +262,12 @@ Partial Public Class frmPatterns
     Private Sub btnAddBodyType_Click(sender As Object, e As EventArgs) Handles btnAddType.Click
         Try
 
-            If CStr(cboBodyType.Text) = "" Then
+            If cboBodyType.Text = "" Then
                 sMsg = "Please enter a body type."
                 CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub
             Else
-                udtPattern.BodyType = ReplaceInvalidSearchChars(CStr(cboBodyType.Text))
+                udtPattern.BodyType = ReplaceInvalidSearchChars(cboBodyType.Text)
                 cboBodyType.Text = udtPattern.BodyType
                 If CheckForPatternBodyTypeRecord() = False Then SavePatternBodyTypeRecord()
             End If
@@ -280,7 +280,7 @@ Partial Public Class frmPatterns
     Private Sub btnDeleteBodyType_Click(sender As Object, e As EventArgs) Handles btnDeleteType.Click
         Try
 
-            If CStr(cboBodyType.Text) = "" Then
+            If cboBodyType.Text = "" Then
                 sMsg = "Please select a body type."
                 CustomBox(sMsg, eMessageBoxButtons.OK)
                 Exit Sub

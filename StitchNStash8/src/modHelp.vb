@@ -54,9 +54,8 @@ Module modHelp
       ' The Finally block closes the file even if the write throws, so the next call can open it
       ' again.
       Try
-         Dim sourceLine As String = sBodyText
          ' WriteLine adds one line break after the closing document tag.
-         sw.WriteLine(sourceLine)
+         sw.WriteLine(sBodyText)
       Finally
          sw.Dispose()
       End Try
