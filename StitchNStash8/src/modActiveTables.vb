@@ -26,7 +26,7 @@ Module modActiveTables
         ' Builds the embroidery report. Rows whose Active value is null are always left out, and
         ' inactive rows appear only when the view is "Show All". Category, Company and ColorFamily
         ' must each equal the chosen filter exactly unless that filter is "All".
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -56,7 +56,7 @@ Module modActiveTables
                 AddCharacterStyles()
 
                 strQuery = "SELECT * FROM Embroidery"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 ' Fill opens the connection itself when it is closed and closes it again
                 ' afterwards, so no explicit Open is needed here.
                 daData.Fill(dtbData)
@@ -177,7 +177,7 @@ Module modActiveTables
     Friend Sub ActiveEquipmentWord(ByVal sFileName As String)
         ' Builds the equipment report, filtered on Type only. Null Active rows are skipped, and
         ' inactive rows need the "Show All" view.
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -197,7 +197,7 @@ Module modActiveTables
             ' reach the caller instead of GeneralError.
             Try
                 strQuery = "SELECT * FROM Equipment"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
@@ -290,7 +290,7 @@ Module modActiveTables
     Friend Sub ActiveFabricsWord(ByVal sFileName As String)
         ' Builds the fabrics report, filtered on Construction and ColorFamily. Null Active rows
         ' are skipped, and inactive rows need the "Show All" view.
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -315,7 +315,7 @@ Module modActiveTables
                 AddCharacterStyles()
 
                 strQuery = "SELECT * FROM Fabrics"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 ' Fill opens and closes the connection itself when it is closed.
                 daData.Fill(dtbData)
                 iCount = dtbData.Rows.Count
@@ -443,7 +443,7 @@ Module modActiveTables
         ' Builds the notions report. It filters on Construction and ColorFamily through the same
         ' udtShow.ShowConstruction and ShowColorFamily values the fabrics report uses. Null Active
         ' rows are skipped, and inactive rows need the "Show All" view.
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -464,7 +464,7 @@ Module modActiveTables
                 AddCharacterStyles()
 
                 strQuery = "SELECT * FROM Notions"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
@@ -588,7 +588,7 @@ Module modActiveTables
         ' Builds the patterns report, filtered on Company, Category and BodyType. Each must match
         ' exactly unless its filter is "All". Null Active rows are skipped, and inactive rows need
         ' the "Show All" view.
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -608,7 +608,7 @@ Module modActiveTables
                 AddCharacterStyles()
 
                 strQuery = "SELECT * FROM Patterns"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
@@ -721,7 +721,7 @@ Module modActiveTables
     Friend Sub ActiveProjectsWord(ByVal sFileName As String)
         ' Builds the projects report, filtered on Type. Null Active rows are skipped, and inactive
         ' rows need the "Show All" view.
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -741,7 +741,7 @@ Module modActiveTables
                 AddCharacterStyles()
 
                 strQuery = "SELECT * FROM Projects"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
@@ -812,7 +812,7 @@ Module modActiveTables
         ' Publisher, Subject and Format must each equal the chosen filter exactly unless it is
         ' "All". An Authors field listing several names matches only a selection equal to the
         ' whole field.
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -834,7 +834,7 @@ Module modActiveTables
                 ' The table is named Books, while the report and ClearRecords key are
                 ' "Publications".
                 strQuery = "SELECT * FROM Books"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
@@ -913,7 +913,7 @@ Module modActiveTables
     '**************************************************************** Sources Active Tables Word File Code **************************************************************************
     Friend Sub ActiveSourcesWord(ByVal sFileName As String)
         ' Builds the vendor report from the Sources table. No udtShow filter or view applies here.
-        Dim connBooks As New SqlCeConnection(gsMaterialsData)
+        Dim connMaterials As New SqlCeConnection(gsMaterialsData)
         Dim strQuery As String
         Dim dtbData As New DataTable
         Dim drwCurrent As DataRow
@@ -933,7 +933,7 @@ Module modActiveTables
                 AddCharacterStyles()
 
                 strQuery = "SELECT * FROM Sources"
-                daData = New SqlCeDataAdapter(strQuery, connBooks)
+                daData = New SqlCeDataAdapter(strQuery, connMaterials)
                 daData.Fill(dtbData)
                 For Each drwCurrent In dtbData.Rows
                     drwCurrent = dtbData.Rows(X)
