@@ -214,8 +214,8 @@ Module modBlankTables
             lRowIdx += 1
 
             sLabel = "Active:"
-            ' The value comes from udtFabric.Active. sData keeps it after this method returns, so
-            ' the next sheet that does not clear sData starts with it.
+            ' The value comes from udtFabric.Active. sData keeps it after this method returns, until
+            ' the next sheet clears it.
             sData = GetYesNo(udtFabric.Active)
             AddTableCells(table, lRowIdx, "StepLabel", "TableBodyStyle", sLabel, sData)
 
