@@ -35,7 +35,7 @@ Public Class frmLicense
             sKey = txtProductKey.Text.Trim().Split(New Char() {"-"c}, 2)
             If sKey.Length <> 2 OrElse Not Integer.TryParse(sKey(0), iLicenseID) OrElse sKey(1) = String.Empty Then
                 sMsg = "Please enter your product key as it was given to you, e.g. 12345-ABCDEF."
-                CustomBox(sMsg, eMessageBoxButtons.OK)
+                CustomBox(sMsg, 1)
                 txtProductKey.Focus()
                 Exit Sub
             End If
@@ -43,7 +43,7 @@ Public Class frmLicense
 
             If Not IsValidEmailFormat(txtEmail.Text.Trim()) Then
                 sMsg = "Please enter a valid email address."
-                CustomBox(sMsg, eMessageBoxButtons.OK)
+                CustomBox(sMsg, 1)
                 txtEmail.Focus()
                 Exit Sub
             End If
@@ -64,7 +64,7 @@ Public Class frmLicense
             If Not bActivated Then
                 sMsg = "Activation failed.  Your program could not be activated at this time." & vbCrLf & vbCrLf
                 sMsg = sMsg & "Please check your product key and internet connection and try again, or contact technical support.  The program will continue in evaluation mode."
-                CustomBox(sMsg, eMessageBoxButtons.OK)
+                CustomBox(sMsg, 1)
                 Exit Sub
             End If
 
@@ -80,7 +80,7 @@ Public Class frmLicense
             UpdateSettings()
 
             sMsg = "Thank you.  Your program has been activated."
-            CustomBox(sMsg, eMessageBoxButtons.OK)
+            CustomBox(sMsg, 1)
 
             Me.Dispose()
             StatusChanged(LoadLicenseRecord())

@@ -12,7 +12,7 @@ Public Class frmLicense1
             If Not IO.File.Exists(sFile) Then
                 btnActivate.Enabled = False
                 Dim sMsg As String = "The license file is missing or has been deactivated.  Please contact technical support for assistance."
-                Dim iAns As Integer = CustomBox(sMsg, eMessageBoxButtons.OK)
+                Dim iAns As Integer = CustomBox(sMsg, 1)
             End If
         Catch ex As Exception
             Dim Technique As String = Reflection.MethodBase.GetCurrentMethod().Name
@@ -30,7 +30,7 @@ Public Class frmLicense1
         Try
 
             Dim sMsg As String = "You have chosen to run this program in demonstration mode." & vbCrLf & vbCrLf & "This program will not print or save while in demonstration mode."
-            Dim iAns As Integer = CustomBox(sMsg, eMessageBoxButtons.OK)
+            Dim iAns As Integer = CustomBox(sMsg, 1)
 
             ' Cleared before the welcome form opens, so the program runs in demo mode where
             ' printing and saving are off.

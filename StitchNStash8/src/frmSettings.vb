@@ -221,7 +221,7 @@ Public Class frmSettings
         Dim iResult As Integer
 
         sMsg = "This command will deactivate your program so that it can be moved to a new computer and CANNOT be undone. Do you wish to continue?"
-        iResult = CustomBox(sMsg, eMessageBoxButtons.YesNo)
+        iResult = CustomBox(sMsg, 2)
         ' CustomBox style 2 returns 2 for confirm. Any other answer leaves everything untouched.
         If iResult <> 2 Then
             Exit Sub
@@ -272,7 +272,7 @@ Public Class frmSettings
         sMsg = sMsg & "Attach this file or copy and paste the text in an email and send to support@samplevendor.example." & vbCrLf & vbCrLf
         sMsg = sMsg & "Once we receive your de-activation code, we will reset your license record." & vbCrLf & vbCrLf
         sMsg = sMsg & "Please note your Product Key.  You will need it for activation on the new computer." & vbCrLf & vbCrLf
-        CustomBox(sMsg, eMessageBoxButtons.OK)
+        CustomBox(sMsg, 1)
 
         ' The file is opened with its associated program. The End that follows skips FormClosing,
         ' so the welcome form is not shown again.

@@ -101,7 +101,7 @@ Module modLicense
                     If System.IO.Directory.Exists("C:\StitchNStash7") = True Then
                         sMsg = "If you are upgrading this program from Stitch-n-Stash v7, we strongly recommend that you review the Upgrade Wizard topic in Program Help. " & vbNewLine & vbNewLine
                         sMsg = sMsg & "You MUST run the Upgrade Wizard before adding any new data to Stitch-n-Stash v8."
-                        CustomBox(sMsg, eMessageBoxButtons.OK)
+                        CustomBox(sMsg, 1)
 
                     End If
 
@@ -113,7 +113,7 @@ Module modLicense
                         If CheckForUpdate() = True Then
                             gbShowUpdate = True
                             sMsg = "There is an update for this program available.  Would you like to close this program and download this update?"
-                            iResponse = CustomBox(sMsg, eMessageBoxButtons.YesNo)
+                            iResponse = CustomBox(sMsg, 2)
                             ' A result of 2 opens the download page and exits. Any other answer
                             ' continues to the welcome screen.
                             If iResponse = 2 Then

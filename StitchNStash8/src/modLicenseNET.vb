@@ -63,7 +63,7 @@ Module modLicenseNET
                     Case "VOI"
                         ' license was not validated, voided.
                         sMsg = "This software license could not be verified. Contact support@vendor.example for assistance."
-                        CustomBox(sMsg, eMessageBoxButtons.OK)
+                        CustomBox(sMsg, 1)
                         If System.IO.File.Exists(sFileName) Then
                             Kill(sFileName)
                         End If
@@ -394,7 +394,7 @@ Module modLicenseNET
         Dim sMessage As String = sMsg
         Dim sControl As String = vbNewLine & "Please record this error and contact technical support."
 
-        CustomBox(sMessage & sControl, eMessageBoxButtons.OK)
+        CustomBox(sMessage & sControl, 1)
 
         ' The separator is added after the message box is shown, so only the log gets it. The log
         ' also omits the contact line.
