@@ -1,7 +1,6 @@
 Module modUpgrade
 
     Private sMsg As String
-    Private mbCopyFailed As Boolean
     ''' <summary>
     ''' Runs the whole upgrade in order: copy the folders, convert the copied database, advance
     ''' the progress bar, report completion, then record the upgrade in the settings.
@@ -10,9 +9,7 @@ Module modUpgrade
         Try
             ' Copy errors are handled inside CopySNSFiles; if any copy failed, the completion
             ' message and upgrade flag are skipped.
-            mbCopyFailed = False
-            Call CopySNSFiles()
-            If mbCopyFailed Then Exit Sub
+            If Not CopySNSFiles() Then Exit Sub
             ' The copied v7 database gets the v8 columns before anything writes to them.
             Call FieldUpdate()
             frmUpgrade.ProgressBar1.PerformStep()
@@ -36,9 +33,10 @@ Module modUpgrade
 
     ''' <summary>
     ''' Copies each known data folder from gsSNSPath to gsSystemPath. gsOldFilePath and
-    ''' gsNewFilePath are overwritten for every folder and end up holding the last pair.
+    ''' gsNewFilePath are overwritten for every folder and end up holding the last pair. Returns
+    ''' False when a copy failed.
     ''' </summary>
-    Friend Sub CopySNSFiles()
+    Friend Function CopySNSFiles() As Boolean
         ' One Try covers all folders, so the first failed copy skips every folder after it.
         Try
             gsOldFilePath = gsSNSPath & "\" & "Databases" & "\"
@@ -96,11 +94,11 @@ Module modUpgrade
             End If
 
 
-
+            Return True
         Catch ex As Exception
-            mbCopyFailed = True
             Call GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
+            Return False
         End Try
-    End Sub
+    End Function
 
 End Module
