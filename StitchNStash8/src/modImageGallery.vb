@@ -239,7 +239,6 @@ Module modImageGallery
                                     sBodyText &= "</tr>" & vbCrLf
                                 End If
                             End If
-                        End If
                         ' The second image goes through the same fallback, sizing and caption
                         ' steps as the first. It shares iCount, so it fills the cell after the
                         ' first picture, on the same row or the next.
@@ -280,6 +279,7 @@ Module modImageGallery
                             If IsEvenNum(iCount) Then
                                 sBodyText &= "</tr>" & vbCrLf
                             End If
+                        End If
                         End If
                     End If
                 End If
@@ -391,7 +391,6 @@ Module modImageGallery
                                         sBodyText &= "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
                             If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                                 sFilname = "Blank_256.png"
                             Else
@@ -430,6 +429,7 @@ Module modImageGallery
                                 If IsEvenNum(iCount) Then
                                     sBodyText &= "</tr>" & vbCrLf
                                 End If
+                            End If
                             End If
                         End If
                     End If
@@ -536,9 +536,6 @@ Module modImageGallery
                                         sBodyText &= "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
-                        End If
-                    End If
                     If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                         sFilname = "Blank_256.png"
                     Else
@@ -576,6 +573,9 @@ Module modImageGallery
                         sBodyText &= "</td>" & vbCrLf
                         If IsEvenNum(iCount) Then
                             sBodyText &= "</tr>" & vbCrLf
+                        End If
+                    End If
+                            End If
                         End If
                     End If
                 End If
@@ -673,7 +673,6 @@ Module modImageGallery
                                 sBodyText &= "</tr>" & vbCrLf
                             End If
                         End If
-                    End If
                     If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                         sFilname = "Blank_256.png"
                     Else
@@ -712,6 +711,7 @@ Module modImageGallery
                         If IsEvenNum(iCount) Then
                             sBodyText &= "</tr>" & vbCrLf
                         End If
+                    End If
                     End If
                 End If
                 iIndex += 1
@@ -829,7 +829,6 @@ Module modImageGallery
                                         sBodyText &= "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
                             If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                                 sFilname = "Blank_256.png"
                             Else
@@ -869,7 +868,6 @@ Module modImageGallery
                                     sBodyText &= "</tr>" & vbCrLf
                                 End If
                             End If
-                        End If
                         ' Not binds tighter than And, so Image3 gives way to the placeholder only
                         ' when Image4 is present and Image3 is not. The blank cell still takes a
                         ' slot and advances iCount, so the fourth picture lands where it would if
@@ -953,6 +951,8 @@ Module modImageGallery
                             sBodyText &= "</td>" & vbCrLf
                             If IsEvenNum(iCount) Then
                                 sBodyText &= "</tr>" & vbCrLf
+                            End If
+                        End If
                             End If
                         End If
                     End If
@@ -1082,7 +1082,6 @@ Module modImageGallery
                                                 sBodyText &= "</tr>" & vbCrLf
                                             End If
                                         End If
-                                    End If
                                     If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                                         sFilname = "Blank_256.png"
                                     Else
@@ -1122,7 +1121,6 @@ Module modImageGallery
                                             sBodyText &= "</tr>" & vbCrLf
                                         End If
                                     End If
-                                End If
                                 ' Image3 gives way to the placeholder only when Image4 is present
                                 ' and Image3 is not, which keeps the cell count the same as when
                                 ' both exist.
@@ -1165,7 +1163,6 @@ Module modImageGallery
                                         sBodyText &= "</tr>" & vbCrLf
                                     End If
                                 End If
-                            End If
 
                             ' Image4 gives way to the placeholder only when Image3 is present and
                             ' Image4 is not.
@@ -1206,6 +1203,9 @@ Module modImageGallery
                                 sBodyText &= "</td>" & vbCrLf
                                 If IsEvenNum(iCount) Then
                                     sBodyText &= "</tr>" & vbCrLf
+                                End If
+                            End If
+                                    End If
                                 End If
                             End If
                         End If
@@ -1319,7 +1319,6 @@ Module modImageGallery
                                 sBodyText &= "</tr>" & vbCrLf
                             End If
                         End If
-                    End If
 
                     If DBNull.Value.Equals(row.Item("Image2")) OrElse CStr(row.Item("Image2")) = String.Empty Then
                         sFilname = "Blank_256.png"
@@ -1443,6 +1442,7 @@ Module modImageGallery
                         sBodyText &= "</tr>" & vbCrLf
                     End If
                 End If
+                    End If
                 End If
                 iIndex += 1
             Next

@@ -171,6 +171,27 @@ Public Class SummariesTests
         Assert.Contains("Old_Felt_1.png", sPage)
         Assert.Contains("Old_Bag_3.png", sPage)
         Assert.True(Regex.Matches(sPage, "<img src=""([^""]+)""").Cast(Of Match).All(Function(m) File.Exists(m.Groups(1).Value.Replace("\", "/"))))
+
+        ' With a screen's filters set, a record they hide gives none of its photos, second to fourth included.
+        Dim sFourth As Object() = {"Image3", "Hidden_3.png", "Image4", "Hidden_4.png"}
+        For Each t In {Tuple.Create("Fabrics", "Fabrics", New Object() {"ColorFamily", "Gray"}),
+                Tuple.Create("Notions", "Notions", New Object() {"Type", "Bed", "ColorFamily", "Gray"}),
+                Tuple.Create("Embroidery", "Embroidery", New Object() {"ColorFamily", "Gray"}),
+                Tuple.Create("Equipment", "Equipment", New Object() {"Type", "Iron"}),
+                Tuple.Create("Patterns", "Patterns", sFourth.Concat({"BodyType", "Petite"}).ToArray),
+                Tuple.Create("Books", "Publications", sFourth.Concat({"Format", "Magazine"}).ToArray),
+                Tuple.Create("Projects", "Projects", sFourth.Concat({"Type", "Bag"}).ToArray)}
+            InsertRecord(t.Item1, New Object() {"Name", "Hidden", "Active", True, "Image2", "Hidden_2.png"}.Concat(t.Item3).ToArray)
+            For i As Integer = 2 To 4
+                NewPhoto(Path.Combine(gsSystemPath, t.Item2, "Images", "Hidden_" & i & ".png"), 300, 200)
+            Next
+        Next
+        udtShow.ShowColorFamily = "Blue" : udtShow.ShowType = "Bed" : udtShow.ShowBodyType = "Misses" : udtShow.ShowFormats = "Book"
+        GenerateCatalogHTML("All", udtShow.ShowView, "Medium", "Medium")
+        sPage = File.ReadAllText(sGallery)
+        Assert.Contains("Denim_1.png", sPage)
+        Assert.Contains("Quilt_3.png", sPage)
+        Assert.DoesNotContain("Hidden", sPage)
     End Sub
 
 End Class
