@@ -228,8 +228,19 @@ Public Class frmVendors
             ' The name is stored after ReplaceInvalidSearchChars, not as typed, and the
             ' existing-record check below runs after it.
             udtVendor.Name = ReplaceInvalidSearchChars(txtVendorName.Text)
-            ' An empty box leaves the matching udtVendor field as it was, either the value loaded
-            ' by GetVendorRecord or the empty string set by ClearSourceRecord.
+            'clear all so a box the user emptied is saved empty, not with the opened record's value
+            udtVendor.ContactName = String.Empty
+            udtVendor.Address1 = String.Empty
+            udtVendor.Address2 = String.Empty
+            udtVendor.City = String.Empty
+            udtVendor.Zip = String.Empty
+            udtVendor.State = String.Empty
+            udtVendor.Country = String.Empty
+            udtVendor.Telephone = String.Empty
+            udtVendor.Fax = String.Empty
+            udtVendor.Email = String.Empty
+            udtVendor.URL = String.Empty
+            udtVendor.Notes = String.Empty
             If txtContactName.Text <> String.Empty Then
                 udtVendor.ContactName = txtContactName.Text
             End If

@@ -82,8 +82,9 @@ Public Class SourcesTests
         Assert.False(frm.chkVendorActive.Checked)
         Assert.Equal(Date.Today.ToShortDateString, udtVendor.DateEntered)
 
-        ' Save changes: the same source, updated, stays on screen.
+        ' Save changes: the same source, updated, stays on screen; a box emptied is saved empty.
         frm.txtCity.Text = "York"
+        frm.txtNotes.Text = ""
         frm.chkVendorActive.Checked = True
         ClickItem(frm.btnSave)
         Assert.Equal("York", frm.txtCity.Text)
@@ -94,7 +95,7 @@ Public Class SourcesTests
         Assert.Equal({"", ""}, {frm.txtVendorName.Text, frm.txtCity.Text})
         SelectSource("Wool_Shop")
         ClickItem(frm.btnOpen)
-        Assert.Equal({"Wool_Shop", "York"}, {frm.txtVendorName.Text, frm.txtCity.Text})
+        Assert.Equal({"Wool_Shop", "York", ""}, {frm.txtVendorName.Text, frm.txtCity.Text, frm.txtNotes.Text})
         Assert.True(frm.chkVendorActive.Checked)
 
         Dim sReport As String = gsSystemPath & "\Sources\Wool_Shop"
